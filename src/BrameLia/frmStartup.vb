@@ -133,6 +133,7 @@ Public Class frmStartup
 
         ' スタイルファイル名の調整
         .StyleFileName = m_objSettings.StyleFileName
+        .DrawBeforeClear = m_objSettings.DrawBeforeclear
 
         ' Talbetia スタート
         .ShowDialog(Me)

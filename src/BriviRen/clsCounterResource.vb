@@ -202,6 +202,27 @@ Namespace BriviRen
 
         End Sub
 
+        ''' <summary>
+        ''' The region of ClipBasePoints, which stand in the monitor's coordinates, moved into the cell
+        ''' whose top-left corner is at the offset.
+        ''' </summary>
+        Public Function CreateClipRegion(ByVal offsetX As Integer, ByVal offsetY As Integer, ByVal objCounterInfo As clsCounterInfoItem) As Region
+            Try
+                Dim ptPoints(objCounterInfo.ClipBasePoints.Count - 1) As Point
+                For i As Integer = 0 To ptPoints.Length - 1
+                    ptPoints(i).X = objCounterInfo.ClipBasePoints(i).X - objCounterInfo.ClipBaseRect.X + offsetX
+                    ptPoints(i).Y = objCounterInfo.ClipBasePoints(i).Y - objCounterInfo.ClipBaseRect.Y + offsetY
+                Next
+
+                Using objPath As New Drawing2D.GraphicsPath
+                    objPath.AddPolygon(ptPoints)
+                    Return New Region(objPath)
+                End Using
+            Catch ex As Exception
+                Throw New ApplicationException(GetMessage("[JSL_E004L05]クリップRegion作成処理失敗　OffsetX[{0}]　OffsetY[{1}]", offsetX, offsetY), ex)
+            End Try
+        End Function
+
         Public ReadOnly Property CounterBitmap() As Bitmap
             Get
                 Return m_objBmp

@@ -201,6 +201,96 @@ Public Partial Class clsMonitorResource
 
     End Sub
 
+    ' Read resource of version 1.0.1
+    ' Blocks hold only an Int32 length and the PNG bytes: the counter count and every size come
+    ' from the style information.
+    Private Sub ReadVer_1_0_1(ByVal objRdSt As IO.FileStream, ByVal objStyleInfo As clsStyleInfo)
+
+        Try
+            m_szImgSize = objStyleInfo.ImageSize
+            m_objBaseBmp = ReadBitmap(objRdSt)
+
+            For Each objCounterInfo As clsCounterInfoItem In objStyleInfo.CounterInfo
+                Dim objCounterBaseBmp As Bitmap = ReadBitmap(objRdSt)
+                m_lstCountrRes.Add(New clsCounterResource(objCounterBaseBmp, ReadBitmap(objRdSt), _
+                                                          objCounterInfo.ClipBaseRect.Size))
+            Next
+
+        Catch ex As Exception
+            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L06]Ver.1.0.1 リソースデータ読込処理失敗"), ex)
+        End Try
+
+    End Sub
+
+    ' Read resource of version 1.0.2 and 1.0.3, the layout that WriteResource writes
+    Private Sub ReadVer_1_0_2(ByVal objRdSt As IO.FileStream)
+
+        Dim szImage As Size
+
+        Try
+            Dim nCounterLen As Integer = ReadInt32(objRdSt)
+
+            m_objBaseBmp = ReadBitmap(objRdSt, m_szImgSize)
+
+            For i As Integer = 1 To nCounterLen
+                Dim objCounterBaseBmp As Bitmap = ReadBitmap(objRdSt, szImage)
+                m_lstCountrRes.Add(New clsCounterResource(objCounterBaseBmp, ReadBitmap(objRdSt, szImage), szImage))
+            Next
+
+        Catch ex As Exception
+            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L07]Ver.1.0.2 リソースデータ読込処理失敗"), ex)
+        End Try
+
+    End Sub
+
+    ' Read one block: Int32 length, Int32 width and Int32 height, then the PNG bytes
+    Private Function ReadBitmap(ByVal objRdSt As IO.Stream, ByRef szImage As Size) As Bitmap
+
+        Dim nImgLen As Integer = ReadInt32(objRdSt)
+        szImage = New Size(ReadInt32(objRdSt), ReadInt32(objRdSt))
+        Return ReadPng(objRdSt, nImgLen)
+
+    End Function
+
+    ' Read one block of version 1.0.1: Int32 length, then the PNG bytes
+    Private Function ReadBitmap(ByVal objRdSt As IO.Stream) As Bitmap
+
+        Return ReadPng(objRdSt, ReadInt32(objRdSt))
+
+    End Function
+
+    Private Function ReadInt32(ByVal objRdSt As IO.Stream) As Integer
+
+        Return BitConverter.ToInt32(ReadBytes(objRdSt, 4), 0)
+
+    End Function
+
+    ' The bitmap is copied so that it does not depend on the stream it was decoded from.
+    Private Function ReadPng(ByVal objRdSt As IO.Stream, ByVal nImgLen As Integer) As Bitmap
+
+        Using objMemStream As New IO.MemoryStream(ReadBytes(objRdSt, nImgLen))
+            Using objImage As Image = Image.FromStream(objMemStream)
+                Return New Bitmap(objImage)
+            End Using
+        End Using
+
+    End Function
+
+    Private Function ReadBytes(ByVal objRdSt As IO.Stream, ByVal nLength As Integer) As Byte()
+
+        Dim bytData(nLength - 1) As Byte
+        Dim nRead As Integer = 0
+        While nRead < nLength
+            Dim nCount As Integer = objRdSt.Read(bytData, nRead, nLength - nRead)
+            If nCount <= 0 Then
+                Throw New IO.EndOfStreamException()
+            End If
+            nRead += nCount
+        End While
+        Return bytData
+
+    End Function
+
     ' Set transparent color
     Public Sub SetTransparentColor(ByVal objColor As Color)
 

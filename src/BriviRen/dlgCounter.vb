@@ -114,8 +114,8 @@ Public Class dlgCounter
 
             objLst = New List(Of clsCboListItem)
             objLst.Add(New clsCboListItem(clsCounterInfoItem.MaxValueFlag.FIXED, "固定"))
-            objLst.Add(New clsCboListItem(clsCounterInfoItem.MaxValueFlag.VALUE, "値の最大値"))
-            objLst.Add(New clsCboListItem(clsCounterInfoItem.MaxValueFlag.PST_MAX, "過去1分間の最大値)"))
+            objLst.Add(New clsCboListItem(clsCounterInfoItem.MaxValueFlag.MAXFIXED, "値の最大値"))
+            objLst.Add(New clsCboListItem(clsCounterInfoItem.MaxValueFlag.FLEXIBLE, "過去1分間の最大値)"))
 
             cboUserMaxValueFlag.DataSource = objLst
             cboUserMaxValueFlag.ValueMember = "Value"

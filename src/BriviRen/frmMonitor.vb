@@ -211,6 +211,116 @@ Partial Public Class frmMonitor
 	End Sub
 
 	''' <summary>
+	''' フォームロード時
+	''' </summary>
+	''' <param name="sender">object</param>
+	''' <param name="e">EventArgs</param>
+	''' <remarks></remarks>
+	Private Sub frmMonitor_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+		Try
+			' 最前面表示
+			m_blnTopMost = TopMost
+			mnuTopMost.Checked = m_blnTopMost
+
+			Call SetupMonitor()
+		Catch excp As Exception
+			Call clsLogWriter.WriteExceptionLog( _
+					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L01]画面ロードイベント処理失敗") _
+					   , excp))
+			' メッセージ表示
+			MessageBox.Show(clsCommon.GetMessage("[JSL_E014001]\nSample Monitor SC の起動に失敗しました。") _
+			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Sets the window up from the style: size and zoom, the first frame, the counters, the
+	''' sampling and drawing timers and the tray icon. The settings menu runs it again.
+	''' </summary>
+	Private Sub SetupMonitor()
+		' 実行中のタイマー停止
+		tmrDraw.Enabled = False
+		If IsNothing(m_objCounterThread) = False Then
+			Call m_objCounterThread.Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
+			Call m_objCounterThread.Dispose()
+		End If
+
+		' 書換用バッファ
+		m_bmpDraw = New Bitmap(m_objStyleInfo.ImageSize.Width, m_objStyleInfo.ImageSize.Height)
+		m_rctScreenBounds = New Rectangle(0, 0, CInt(m_objStyleInfo.ImageSize.Width * m_objStyleInfo.Zoom) _
+										  , CInt(m_objStyleInfo.ImageSize.Height * m_objStyleInfo.Zoom))
+		Me.ClientSize = m_rctScreenBounds.Size
+		Me.BackColor = m_objStyleInfo.TransmitColor
+		Me.TransparencyKey = m_objStyleInfo.TransmitColor
+		Me.Text = m_objStyleInfo.MonitorName
+
+		' 最初のフレーム
+		Dim objGraph As Graphics = Graphics.FromImage(m_bmpDraw)
+		objGraph.Clear(m_objStyleInfo.TransmitColor)
+		m_objResource.DrawBaseBitmap(objGraph, New Rectangle(0, 0, m_bmpDraw.Width, m_bmpDraw.Height))
+		objGraph.Dispose()
+		Me.Invalidate()
+
+		' カウンター作成、値取得は1秒毎
+		Call CreateCounter()
+		m_intSecond = 0
+		m_objCounterThread = New System.Threading.Timer(AddressOf SetCounterValue_TimerProc, Nothing, 0, 1000)
+
+		' 描画は1秒にFrameNumberコマ
+		tmrDraw.Interval = 1000 \ m_objStyleInfo.FrameNumber
+		tmrDraw.Enabled = True
+
+		' タスクトレイアイコン
+		If IsNothing(m_objStyleInfo.TaskTrayIcon) = False Then
+			NotifyIcon.Icon = m_objStyleInfo.TaskTrayIcon
+		End If
+		NotifyIcon.Visible = m_objStyleInfo.ShowTaskTrayIcon
+	End Sub
+
+	''' <summary>
+	''' メニュー「設定」イベント処理
+	''' </summary>
+	''' <param name="sender">Object</param>
+	''' <param name="e">EventArgs</param>
+	''' <remarks></remarks>
+	Private Sub mnuSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+		Try
+			Dim dlg As New dlgSetting
+			dlg.StyleInfo = m_objStyleInfo
+			dlg.StyleFileName = m_strStyleFileName
+			dlg.DrawBeforeClear = m_blnDrawBeforeClear
+			' Cancel changes nothing.
+			If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+				Exit Sub
+			End If
+
+			m_blnDrawBeforeClear = dlg.DrawBeforeClear
+			' A resource is returned only when another style was read.
+			If IsNothing(dlg.Resource) = False Then
+				m_objResource.Dispose()
+				m_objResource = dlg.Resource
+				m_strStyleFileName = dlg.StyleFileName
+			End If
+			m_objStyleInfo = dlg.StyleInfo
+			If dlg.ChangeFlag Then
+				Using objFileMgr As New clsFileManager
+					objFileMgr.SaveStyleFile(m_strStyleFileName, m_objStyleInfo, m_objResource)
+				End Using
+			End If
+
+			Call SetupMonitor()
+			RaiseEvent OnChangeSetting()
+		Catch excp As Exception
+			Call clsLogWriter.WriteExceptionLog( _
+					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L10]メニュー「設定」ボタンクリック処理失敗") _
+					   , excp))
+			' メッセージ表示
+			MessageBox.Show(clsCommon.GetMessage("[JSL_E014007]\n変更内容の保存に失敗しました。") _
+			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
+		End Try
+	End Sub
+
+	''' <summary>
 	''' カウンター作成処理
 	''' </summary>
 	''' <remarks></remarks>
