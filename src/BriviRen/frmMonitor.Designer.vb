@@ -97,6 +97,7 @@ Partial Class frmMonitor
 		Me.lblToolTip.TabIndex = 1
 		Me.lblToolTip.Text = "Label1"
 		Me.lblToolTip.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.lblToolTip.UseCompatibleTextRendering = True
 		Me.lblToolTip.Visible = False
 		'
 		'NotifyIcon

@@ -1,0 +1,228 @@
+' The monitor window on the shipped style, shown the way frmStartup shows it.
+Public Class MonitorTests
+
+    Private m_strDir As String
+    Private m_strStyleFile As String
+    Private m_frmMonitor As frmMonitor
+    Private m_intChanges As Integer
+
+    <SetUp>
+    Public Sub ShowMonitor()
+        m_strDir = NewTempDir()
+        m_strStyleFile = Path.Combine(m_strDir, "Sample.jss")
+        File.Copy(TestFile("Sample.jss"), m_strStyleFile)
+        Dim objFileMgr As New clsFileManager
+        objFileMgr.ReadStyleFile(m_strStyleFile)
+
+        m_intChanges = 0
+        m_frmMonitor = New frmMonitor With {.StyleInfo = objFileMgr.StyleInfo, .Resource = objFileMgr.Resource,
+                                            .StyleFileName = m_strStyleFile, .StartPosition = FormStartPosition.Manual,
+                                            .FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False,
+                                            .Location = New Point(100, 100)}
+        AddHandler m_frmMonitor.OnChangeSetting, Sub() m_intChanges += 1
+        m_frmMonitor.Show()
+        Pump(300)
+    End Sub
+
+    <TearDown>
+    Public Sub CloseMonitor()
+        m_frmMonitor.Dispose()
+    End Sub
+
+    Private Function CounterState(ByVal intCounter As Integer, ByVal strField As String) As Object
+        Dim objItem As Object = DirectCast(Member(m_frmMonitor, "m_objCounterValue"), Array).GetValue(intCounter)
+        Return objItem.GetType().GetField(strField).GetValue(objItem)
+    End Function
+
+    Private Sub StopSampling()
+        DirectCast(Member(m_frmMonitor, "m_objCounterThread"), Threading.Timer).Change(Threading.Timeout.Infinite, Threading.Timeout.Infinite)
+    End Sub
+
+    Private Sub MouseEvent(ByVal strEvent As String, ByVal intButton As MouseButtons, ByVal intX As Integer, ByVal intY As Integer, Optional ByVal intDelta As Integer = 0)
+        Invoke(m_frmMonitor, strEvent, New MouseEventArgs(intButton, 0, intX, intY, intDelta))
+    End Sub
+
+    Private Function ToolTip() As Label
+        Return DirectCast(Member(m_frmMonitor, "lblToolTip"), Label)
+    End Function
+
+    Private Function MenuItem(ByVal strName As String) As ToolStripMenuItem
+        Return DirectCast(Member(m_frmMonitor, strName), ToolStripMenuItem)
+    End Function
+
+    ' Sets the settings dialog up with objEdit once it is shown, then presses OK or Cancel.
+    Private Sub RunSettings(ByVal objEdit As Action(Of dlgSetting), Optional ByVal blnOK As Boolean = True)
+        WhenShown(Of dlgSetting)(
+            Sub(dlg)
+                objEdit(dlg)
+                DirectCast(Member(dlg, If(blnOK, "OK_Button", "Cancel_Button")), Button).PerformClick()
+            End Sub)
+        MenuItem("mnuSetting").PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub DrawsTheBarTheClockDigitsAndTheClockText()
+        Assert.AreEqual(New Size(160, 48), m_frmMonitor.ClientSize)
+        Assert.AreEqual("Sample", m_frmMonitor.Text)
+        Pump(2500)
+        StopSampling()
+        Pump(300)
+        Dim bmpDraw As Bitmap = DirectCast(Member(m_frmMonitor, "m_bmpDraw"), Bitmap)
+        Dim lstInfo As List(Of clsCounterInfoItem) = m_frmMonitor.StyleInfo.CounterInfo
+
+        ' The CPU bar shows the sheet cell of its current frame.
+        Using bmpCell As Bitmap = CellImage(m_frmMonitor.Resource, 0, CInt(CounterState(0, "intImgID")), lstInfo(0).ClipBaseRect.Size)
+            Assert.IsTrue(SamePixels(bmpDraw, lstInfo(0).ClipBaseRect, bmpCell, Point.Empty))
+        End Using
+
+        ' The ones digit of the second shows the digit image of a second just sampled.
+        Dim intDigit As Integer = CInt(CounterState(5, "intImgID"))
+        Assert.Contains(intDigit, New Integer() {Now.Second Mod 10, Now.AddSeconds(-1).Second Mod 10, Now.AddSeconds(-2).Second Mod 10})
+        Using bmpCell As Bitmap = CellImage(m_frmMonitor.Resource, 5, intDigit, lstInfo(5).ClipBaseRect.Size)
+            Assert.IsTrue(SamePixels(bmpDraw, lstInfo(5).ClipBaseRect, bmpCell, Point.Empty))
+        End Using
+
+        ' The hour text is the counter's base cell with "[V]:" drawn on it.
+        Using bmpText As New Bitmap(160, 48)
+            Using objGraph As Graphics = Graphics.FromImage(bmpText)
+                m_frmMonitor.Resource.DrawBitmap(objGraph, 2, 0, lstInfo(2).ClipBaseRect.Location)
+                m_frmMonitor.DrawText(objGraph, lstInfo(2), Now.Hour)
+            End Using
+            Assert.IsTrue(SamePixels(bmpDraw, lstInfo(2).ClipBaseRect, bmpText, lstInfo(2).ClipBaseRect.Location))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub DraggingMovesTheWindowAndReportsTheChange()
+        MouseEvent("OnMouseDown", MouseButtons.Left, 5, 40)
+        MouseEvent("OnMouseMove", MouseButtons.Left, 35, 60)
+        MouseEvent("OnMouseUp", MouseButtons.Left, 35, 60)
+
+        Assert.AreEqual(New Point(130, 120), m_frmMonitor.Location)
+        Assert.AreEqual(1, m_intChanges)
+    End Sub
+
+    <Test>
+    Public Sub HoverShowsTheCounterNameUntilThePointerLeaves()
+        MouseEvent("OnMouseMove", MouseButtons.None, 20, 12)
+        Assert.IsTrue(ToolTip().Visible)
+        Assert.AreEqual("CPU", ToolTip().Text)
+
+        MouseEvent("OnMouseMove", MouseButtons.None, 5, 40)
+        Assert.IsFalse(ToolTip().Visible)
+    End Sub
+
+    <Test>
+    Public Sub WheelDrivesTheGaugeToFullOrEmpty()
+        StopSampling()
+        MouseEvent("OnMouseWheel", MouseButtons.None, 20, 12, -120)
+        Assert.AreEqual(100.0, CDbl(CounterState(0, "dblCurrentValue")))
+
+        MouseEvent("OnMouseWheel", MouseButtons.None, 20, 12, 120)
+        Assert.AreEqual(0.0, CDbl(CounterState(0, "dblCurrentValue")))
+    End Sub
+
+    <Test>
+    Public Sub TopMostItemTogglesAndReportsTheChange()
+        MenuItem("mnuTopMost").PerformClick()
+        Assert.IsTrue(m_frmMonitor.TopMost)
+        Assert.IsTrue(MenuItem("mnuTopMost").Checked)
+        Assert.AreEqual(1, m_intChanges)
+
+        MenuItem("mnuTopMost").PerformClick()
+        Assert.IsFalse(m_frmMonitor.TopMost)
+    End Sub
+
+    <Test>
+    Public Sub VersionItemShowsTheAssemblysVersionAndCopyright()
+        Dim strShown As String = Nothing
+        WhenShown(Of VersionInfo)(
+            Sub(dlg)
+                strShown = DirectCast(Member(dlg, "lblInfo"), Label).Text & "|" & DirectCast(Member(dlg, "lblCopyright"), Label).Text
+                dlg.Close()
+            End Sub)
+        MenuItem("mnuVersion").PerformClick()
+
+        Dim objInfo As New ApplicationServices.AssemblyInfo(GetType(frmMonitor).Assembly)
+        Assert.AreEqual("Version: " & objInfo.Version.ToString() & "|" & objInfo.Copyright, strShown)
+        StringAssert.StartsWith("Copy right(C)", objInfo.Copyright)
+    End Sub
+
+    <Test>
+    Public Sub CloseItemEndsTheMonitor()
+        MenuItem("mnuClose").PerformClick()
+        Assert.IsTrue(m_frmMonitor.IsDisposed)
+    End Sub
+
+    <Test>
+    Public Sub SettingsOKAppliesZoomAndClearAndKeepsThemInTheStyleFile()
+        Dim lstMessages As New List(Of String)
+        RunSettings(
+            Sub(dlg)
+                AnswerMessageBox(lstMessages)
+                DirectCast(Member(dlg, "chkDrawClear"), CheckBox).Checked = True
+                DirectCast(Member(dlg, "updZoom"), NumericUpDown).Value = 200
+            End Sub)
+
+        Assert.AreEqual(New Size(320, 96), m_frmMonitor.ClientSize)
+        Assert.IsTrue(m_frmMonitor.DrawBeforeClear)
+        Assert.AreEqual(1, m_intChanges)
+        Assert.AreEqual(New String() {"このチェックをＯＮにすると表示がちらつく場合があります。"}, lstMessages.ToArray())
+        Dim objFileMgr As New clsFileManager
+        objFileMgr.ReadStyleFile(m_strStyleFile)
+        Assert.AreEqual(2.0F, objFileMgr.StyleInfo.Zoom)
+    End Sub
+
+    <Test>
+    Public Sub SettingsCancelChangesNothing()
+        Dim dtWritten As DateTime = File.GetLastWriteTimeUtc(m_strStyleFile)
+        RunSettings(Sub(dlg) DirectCast(Member(dlg, "updZoom"), NumericUpDown).Value = 300, False)
+
+        Assert.AreEqual(New Size(160, 48), m_frmMonitor.ClientSize)
+        Assert.AreEqual(0, m_intChanges)
+        Assert.AreEqual(dtWritten, File.GetLastWriteTimeUtc(m_strStyleFile))
+    End Sub
+
+    <Test>
+    Public Sub EditedCounterShowsItsNewNameAndIsSaved()
+        RunSettings(
+            Sub(dlg)
+                DirectCast(Member(dlg, "lstCounter"), ListView).Items(0).Selected = True
+                WhenShown(Of dlgCounter)(
+                    Sub(dlgEdit)
+                        DirectCast(Member(dlgEdit, "txtCounterName"), TextBox).Text = "Processor"
+                        DirectCast(Member(dlgEdit, "cboCounterType"), ComboBox).SelectedValue = CInt(clsCounterInfoItem.CounterType.CPU_AVE)
+                        DirectCast(Member(dlgEdit, "OK_Button"), Button).PerformClick()
+                    End Sub)
+                DirectCast(Member(dlg, "btnEdit"), Button).PerformClick()
+            End Sub)
+
+        MouseEvent("OnMouseMove", MouseButtons.None, 20, 12)
+        Assert.AreEqual("Processor", ToolTip().Text)
+        Dim objFileMgr As New clsFileManager
+        objFileMgr.ReadStyleFile(m_strStyleFile)
+        Assert.AreEqual("Processor", objFileMgr.StyleInfo.CounterInfo(0).CounterName)
+        Assert.AreEqual(clsCounterInfoItem.CounterType.CPU_AVE, objFileMgr.StyleInfo.CounterInfo(0).Type)
+    End Sub
+
+    <Test>
+    Public Sub AnotherStyleReadInTheSettingsBecomesTheMonitors()
+        Dim strOther As String = Path.Combine(m_strDir, "Other.jss")
+        Dim objStyle As clsStyleInfo = m_frmMonitor.StyleInfo.Copy()
+        objStyle.MonitorName = "Other"
+        objStyle.Zoom = 0.5F
+        Call New clsFileManager().SaveStyleFile(strOther, objStyle, m_frmMonitor.Resource)
+
+        RunSettings(
+            Sub(dlg)
+                AnswerOpenFile(DirectCast(Member(dlg, "dlgOpen"), FileDialog), strOther)
+                DirectCast(Member(dlg, "btnReadStyle"), Button).PerformClick()
+            End Sub)
+
+        Assert.AreEqual("Other", m_frmMonitor.Text)
+        Assert.AreEqual(New Size(80, 24), m_frmMonitor.ClientSize)
+        Assert.AreEqual(strOther, m_frmMonitor.StyleFileName)
+        Assert.AreEqual(1, m_intChanges)
+    End Sub
+
+End Class
