@@ -27,6 +27,7 @@ Public Class MonitorTests
     <TearDown>
     Public Sub CloseMonitor()
         m_frmMonitor.Dispose()
+        Pump(200)
     End Sub
 
     Private Function CounterState(ByVal intCounter As Integer, ByVal strField As String) As Object
@@ -203,6 +204,33 @@ Public Class MonitorTests
         objFileMgr.ReadStyleFile(m_strStyleFile)
         Assert.AreEqual("Processor", objFileMgr.StyleInfo.CounterInfo(0).CounterName)
         Assert.AreEqual(clsCounterInfoItem.CounterType.CPU_AVE, objFileMgr.StyleInfo.CounterInfo(0).Type)
+    End Sub
+
+    <Test>
+    Public Sub UserCounterPickedInTheBrowserDrivesItsGauge()
+        RunSettings(
+            Sub(dlg)
+                DirectCast(Member(dlg, "lstCounter"), ListView).Items(0).Selected = True
+                WhenShown(Of dlgCounter)(
+                    Sub(dlgEdit)
+                        DirectCast(Member(dlgEdit, "cboCategoryType"), ComboBox).SelectedValue = CInt(clsCounterInfoItem.CounterCategoryType.USER_TYPE)
+                        WhenShown(Of GarvoZo.frmPdhCounter)(
+                            Sub(frmBrowse)
+                                frmBrowse.CounterQuery = "\Processor(_Total)\% Processor Time"
+                                frmBrowse.SetQuery()
+                                DirectCast(Member(frmBrowse, "OK_Button"), Button).PerformClick()
+                            End Sub)
+                        DirectCast(Member(dlgEdit, "btnRefalence"), Button).PerformClick()
+                        DirectCast(Member(dlgEdit, "OK_Button"), Button).PerformClick()
+                    End Sub)
+                DirectCast(Member(dlg, "btnEdit"), Button).PerformClick()
+            End Sub)
+        Pump(1500)
+
+        Assert.AreEqual(clsCounterInfoItem.CounterType.USER_NOW, m_frmMonitor.StyleInfo.CounterInfo(0).Type)
+        Dim objCounter As PerformanceCounter = DirectCast(CounterState(0, "objPdhCouner"), PerformanceCounter)
+        Assert.AreEqual("Processor|_Total|% Processor Time", objCounter.CategoryName & "|" & objCounter.InstanceName & "|" & objCounter.CounterName)
+        Assert.That(CDbl(CounterState(0, "dblCurrentValue")), NUnit.Framework.Is.InRange(0.0, 100.0))
     End Sub
 
     <Test>
