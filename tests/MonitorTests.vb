@@ -5,6 +5,7 @@ Public Class MonitorTests
     Private m_strStyleFile As String
     Private m_frmMonitor As frmMonitor
     Private m_intChanges As Integer
+    Private m_blnTopMostAtChange As Boolean
 
     <SetUp>
     Public Sub ShowMonitor()
@@ -19,7 +20,11 @@ Public Class MonitorTests
                                             .StyleFileName = m_strStyleFile, .StartPosition = FormStartPosition.Manual,
                                             .FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False,
                                             .Location = New Point(100, 100)}
-        AddHandler m_frmMonitor.OnChangeSetting, Sub() m_intChanges += 1
+        AddHandler m_frmMonitor.OnChangeSetting,
+            Sub()
+                m_intChanges += 1
+                m_blnTopMostAtChange = m_frmMonitor.TopMost
+            End Sub
         m_frmMonitor.Show()
         Pump(300)
     End Sub
@@ -129,6 +134,7 @@ Public Class MonitorTests
         Assert.IsTrue(m_frmMonitor.TopMost)
         Assert.IsTrue(MenuItem("mnuTopMost").Checked)
         Assert.AreEqual(1, m_intChanges)
+        Assert.IsTrue(m_blnTopMostAtChange)
 
         MenuItem("mnuTopMost").PerformClick()
         Assert.IsFalse(m_frmMonitor.TopMost)

@@ -263,7 +263,6 @@ Partial Public Class frmMonitor
 
 		' カウンター作成、値取得は1秒毎
 		Call CreateCounter()
-		m_intSecond = 0
 		m_objCounterThread = New System.Threading.Timer(AddressOf SetCounterValue_TimerProc, Nothing, 0, 1000)
 
 		' 描画は1秒にFrameNumberコマ
@@ -1921,8 +1920,7 @@ Partial Public Class frmMonitor
 	' メニュー「最前面表示」イベント処理
 	Private Sub mnuTopMost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs _
 								 ) Handles mnuTopMost.Click
-		' OnChangeSetting handlers already see the new m_blnTopMost, but the form's TopMost is set
-		' only after they return.
+		' TopMost is set before OnChangeSetting, so its handlers save the new choice.
 		Try
 			' チェック状態を反転する
 			If mnuTopMost.Checked Then
@@ -1932,11 +1930,11 @@ Partial Public Class frmMonitor
 				m_blnTopMost = True
 				mnuTopMost.Checked = True
 			End If
-			' 設定通知
-			RaiseEvent OnChangeSetting()
-
 			' TopMost設定
 			TopMost = m_blnTopMost
+
+			' 設定通知
+			RaiseEvent OnChangeSetting()
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
 					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L11]メニュー「最前面表示」ボタンクリック処理失敗") _
