@@ -99,6 +99,32 @@ Public Class MonitorTests
     End Sub
 
     <Test>
+    Public Sub TextItemsPadSuppressAndNameTheirValues()
+        Dim objCases(,) As Object = {
+            {clsCounterInfoItem.CounterType.TEXT_SECOND, True, "[V]s", 5L, "05s"},
+            {clsCounterInfoItem.CounterType.TEXT_SECOND, False, "", 5L, " 5"},
+            {clsCounterInfoItem.CounterType.TEXT_CPU_NOW, True, "", 7L, "007"},
+            {clsCounterInfoItem.CounterType.TEXT_DATE_YYYY, False, "", 12L, "  12"},
+            {clsCounterInfoItem.CounterType.TEXT_AMPM, True, "", 12L, "PM"},
+            {clsCounterInfoItem.CounterType.TEXT_WEEK, True, "", 6L, "土"},
+            {clsCounterInfoItem.CounterType.TEXT_MEM_VALUE, False, "[V]B", 54321L, "54.3KB"},
+            {clsCounterInfoItem.CounterType.TEXT_FIXED, True, "CPU", 1L, "CPU"}}
+        For i As Integer = 0 To objCases.GetLength(0) - 1
+            Dim objItem As New clsCounterInfoItem With {.Type = objCases(i, 0), .ZeroSuppress = objCases(i, 1), .Text = objCases(i, 2),
+                                                        .ClipBaseRect = New Rectangle(0, 0, 60, 16), .FontColor = Color.Black}
+            Using bmpActual As New Bitmap(60, 16), bmpExpected As New Bitmap(60, 16)
+                Using objGraph As Graphics = Graphics.FromImage(bmpActual)
+                    m_frmMonitor.DrawText(objGraph, objItem, objCases(i, 3))
+                End Using
+                Using objGraph As Graphics = Graphics.FromImage(bmpExpected)
+                    objGraph.DrawString(objCases(i, 4), objItem.TextFont, Brushes.Black, objItem.ClipBaseRect)
+                End Using
+                Assert.IsTrue(SamePixels(bmpActual, objItem.ClipBaseRect, bmpExpected, Point.Empty), "case {0}", i)
+            End Using
+        Next
+    End Sub
+
+    <Test>
     Public Sub DraggingMovesTheWindowAndReportsTheChange()
         MouseEvent("OnMouseDown", MouseButtons.Left, 5, 40)
         MouseEvent("OnMouseMove", MouseButtons.Left, 35, 60)
@@ -188,6 +214,18 @@ Public Class MonitorTests
         Assert.AreEqual(New Size(160, 48), m_frmMonitor.ClientSize)
         Assert.AreEqual(0, m_intChanges)
         Assert.AreEqual(dtWritten, File.GetLastWriteTimeUtc(m_strStyleFile))
+    End Sub
+
+    <Test>
+    Public Sub EditWithNoCounterSelectedWarns()
+        Dim lstMessages As New List(Of String)
+        RunSettings(
+            Sub(dlg)
+                AnswerMessageBox(lstMessages)
+                DirectCast(Member(dlg, "btnEdit"), Button).PerformClick()
+            End Sub)
+
+        Assert.AreEqual(New String() {"[JSL_W013003]" & vbCrLf & "編集するカウンタが選択されていません。"}, lstMessages.ToArray())
     End Sub
 
     <Test>
