@@ -77,7 +77,8 @@ Public Class StartupTests
     End Sub
 
     <Test>
-    Public Sub UnreadableStyleAsksForAnotherAndKeepsThePick()
+    Public Sub UnreadableSettingsAndStyleGiveDefaultsAndAskForAStyle()
+        File.WriteAllText(Path.Combine(m_strDir, "Setting.xml"), "<Settings")
         File.WriteAllText(Path.Combine(m_strDir, "Broken.jss"), "not a style")
         Dim strGood As String = Path.Combine(NewTempDir(), "Good.jss")
         File.Copy(TestFile("Sample.jss"), strGood)
@@ -89,6 +90,7 @@ Public Class StartupTests
 
         CloseFromMenu(WindowNamed("Sample"))
         Assert.AreEqual(strGood, ReadSettings().StyleFileName)
+        StringAssert.Contains("[JSM_E001L02]", File.ReadAllText(Path.Combine(m_strDir, "Error.txt")))
     End Sub
 
     <Test>

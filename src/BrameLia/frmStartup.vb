@@ -176,9 +176,10 @@ Public Class frmStartup
       filePath = Path.Combine(Application.StartupPath, SETTING_FILE)
       If File.Exists(filePath) Then
         Dim ser As New XmlSerializer(GetType(clsSetting))
-        Dim fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
-        m_objSettings = DirectCast(ser.Deserialize(fs), clsSetting)
-        fs.Close()
+        ' The file is closed on failure as well, so that it can be written again.
+        Using fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
+          m_objSettings = DirectCast(ser.Deserialize(fs), clsSetting)
+        End Using
       Else
         m_objSettings = New clsSetting
       End If
