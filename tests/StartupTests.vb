@@ -96,12 +96,8 @@ Public Class StartupTests
     <Test>
     Public Sub UnsupportedVersionWarnsAndCancelEndsTheProgram()
         ' A 1.0.0 style has no resource section, and the version check refuses it.
-        Dim objXml As New MemoryStream
-        Call New XmlSerializer(GetType(clsStyleInfo)).Serialize(objXml, New clsStyleInfo With {.Version = "1.0.0"})
         Using objFile As New FileStream(Path.Combine(m_strDir, "Old.jss"), FileMode.Create)
-            objFile.Write(Text.Encoding.ASCII.GetBytes("JSS"), 0, 3)
-            objFile.Write(BitConverter.GetBytes(CInt(objXml.Length)), 0, 4)
-            objXml.WriteTo(objFile)
+            WriteStyleHead(objFile, New clsStyleInfo With {.Version = "1.0.0"})
         End Using
 
         StartApp()

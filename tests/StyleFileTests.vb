@@ -99,12 +99,8 @@ Public Class StyleFileTests
         ' The 1.0.1 layout: the header, the XML block, then for the base and for each counter's base
         ' and sheet an Int32 length and the PNG bytes, with no counter count and no sizes.
         objStyle.Version = "1.0.1"
-        Dim objXml As New MemoryStream
-        Call New XmlSerializer(GetType(clsStyleInfo)).Serialize(objXml, objStyle)
         Using objFile As New FileStream(strFile, FileMode.Create)
-            objFile.Write(Text.Encoding.ASCII.GetBytes("JSS"), 0, 3)
-            objFile.Write(BitConverter.GetBytes(CInt(objXml.Length)), 0, 4)
-            objXml.WriteTo(objFile)
+            WriteStyleHead(objFile, objStyle)
             WritePng(objFile, DirectCast(Member(objResource, "m_objBaseBmp"), Bitmap))
             For Each objCounterRes As clsCounterResource In DirectCast(Member(objResource, "m_lstCountrRes"), List(Of clsCounterResource))
                 WritePng(objFile, objCounterRes.CounterBaseBitmap)

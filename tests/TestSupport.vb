@@ -104,6 +104,15 @@ Friend Module TestSupport
         Return True
     End Function
 
+    ' Writes the "JSS" header and the style's XML block as SaveStyleFile does, keeping the style's version.
+    Public Sub WriteStyleHead(ByVal objFile As Stream, ByVal objStyle As clsStyleInfo)
+        Dim objXml As New MemoryStream
+        Call New Xml.Serialization.XmlSerializer(GetType(clsStyleInfo)).Serialize(objXml, objStyle)
+        objFile.Write(Text.Encoding.ASCII.GetBytes("JSS"), 0, 3)
+        objFile.Write(BitConverter.GetBytes(CInt(objXml.Length)), 0, 4)
+        objXml.WriteTo(objFile)
+    End Sub
+
     ' True when the two bitmaps hold the same pixels in the given areas.
     Public Function SamePixels(ByVal bmpA As Bitmap, ByVal rctA As Rectangle, ByVal bmpB As Bitmap, ByVal ptB As Point) As Boolean
         For y As Integer = 0 To rctA.Height - 1
