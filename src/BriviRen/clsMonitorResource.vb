@@ -276,6 +276,7 @@ Public Partial Class clsMonitorResource
 
     End Function
 
+    ' Unlike clsCommon.StreamCopy, this refuses a stream that ends early.
     Private Function ReadBytes(ByVal objRdSt As IO.Stream, ByVal nLength As Integer) As Byte()
 
         Dim bytData(nLength - 1) As Byte
