@@ -99,6 +99,19 @@ Public Class MonitorTests
     End Sub
 
     <Test>
+    Public Sub BatteryItemIsSampledBesideTheCpu()
+        clsLogWriter.Initialize(Path.Combine(m_strDir, "Log.txt"), Path.Combine(m_strDir, "Error.txt"), Path.Combine(m_strDir, "Debug.txt"), False, 1024000L)
+        m_frmMonitor.StyleInfo.CounterInfo(2).Type = clsCounterInfoItem.CounterType.TEXT_BATTERY_NOW
+        Invoke(m_frmMonitor, "SetupMonitor")
+        Pump(1500)
+
+        Assert.GreaterOrEqual(CDbl(CounterState(1, "dblCurrentValue")), 0.0)
+        Dim dblBattery As Double = CDbl(CounterState(2, "dblCurrentValue"))
+        Assert.IsTrue(dblBattery >= 0 AndAlso dblBattery <= 100, "battery {0}", dblBattery)
+        Assert.IsFalse(File.Exists(Path.Combine(m_strDir, "Error.txt")))
+    End Sub
+
+    <Test>
     Public Sub TextItemsPadSuppressAndNameTheirValues()
         Dim objCases(,) As Object = {
             {clsCounterInfoItem.CounterType.TEXT_SECOND, True, "[V]s", 5L, "05s"},
@@ -171,13 +184,13 @@ Public Class MonitorTests
         Dim strShown As String = Nothing
         WhenShown(Of VersionInfo)(
             Sub(dlg)
-                strShown = DirectCast(Member(dlg, "lblInfo"), Label).Text & "|" & DirectCast(Member(dlg, "lblCopyright"), Label).Text
+                strShown = dlg.Text & "|" & DirectCast(Member(dlg, "lblInfo"), Label).Text & "|" & DirectCast(Member(dlg, "lblCopyright"), Label).Text
                 dlg.Close()
             End Sub)
         MenuItem("mnuVersion").PerformClick()
 
         Dim objInfo As New ApplicationServices.AssemblyInfo(GetType(frmMonitor).Assembly)
-        Assert.AreEqual("Version: " & objInfo.Version.ToString() & "|" & objInfo.Copyright, strShown)
+        Assert.AreEqual("App のバージョン情報|Version: " & objInfo.Version.ToString() & "|" & objInfo.Copyright, strShown)
         StringAssert.StartsWith("Copy right(C)", objInfo.Copyright)
     End Sub
 
@@ -198,6 +211,13 @@ Public Class MonitorTests
             End Sub)
 
         Assert.AreEqual(New Size(320, 96), m_frmMonitor.ClientSize)
+        ' No tick has run since SetupMonitor: its first frame shows the image items at image 0.
+        Dim lstInfo As List(Of clsCounterInfoItem) = m_frmMonitor.StyleInfo.CounterInfo
+        For Each intCounter As Integer In {0, 4, 5}
+            Using bmpCell As Bitmap = CellImage(m_frmMonitor.Resource, intCounter, 0, lstInfo(intCounter).ClipBaseRect.Size)
+                Assert.IsTrue(SamePixels(DirectCast(Member(m_frmMonitor, "m_bmpDraw"), Bitmap), lstInfo(intCounter).ClipBaseRect, bmpCell, Point.Empty), "item {0}", intCounter)
+            End Using
+        Next
         Assert.IsTrue(m_frmMonitor.DrawBeforeClear)
         Assert.AreEqual(1, m_intChanges)
         Assert.AreEqual(New String() {"このチェックをＯＮにすると表示がちらつく場合があります。"}, lstMessages.ToArray())

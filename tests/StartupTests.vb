@@ -34,6 +34,11 @@ Public Class StartupTests
         Return strWindow.Split(ControlChars.Lf)(0)
     End Function
 
+    ' The start's message boxes carry its MODULE_NM.
+    Private Function MessageTitle() As String
+        Return CStr(GetType(BrameLia.frmStartup).GetField("MODULE_NM", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+    End Function
+
     ' Gives the keyboard to the window with this title, then sends it the keys.
     Private Sub KeysTo(ByVal strTitle As String, ByVal strKeys As String)
         RunTool("xdotool", "windowfocus " & WindowNamed(strTitle))
@@ -84,7 +89,7 @@ Public Class StartupTests
         File.Copy(TestFile("Sample.jss"), strGood)
 
         StartApp()
-        KeysTo("J.S Monitor SC", "key Return")
+        KeysTo(MessageTitle(), "key Return")
         KeysTo("Open", "type --delay 20 " & strGood)
         RunTool("xdotool", "key Return")
 
@@ -101,7 +106,7 @@ Public Class StartupTests
         End Using
 
         StartApp()
-        KeysTo("J.S Monitor SC", "key Return")
+        KeysTo(MessageTitle(), "key Return")
         KeysTo("Open", "key Escape")
 
         Assert.IsTrue(m_objApp.WaitForExit(10000), "the program did not end")

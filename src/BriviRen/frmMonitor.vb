@@ -254,15 +254,24 @@ Partial Public Class frmMonitor
 		Me.TransparencyKey = m_objStyleInfo.TransmitColor
 		Me.Text = m_objStyleInfo.MonitorName
 
-		' 最初のフレーム
+		' カウンター作成
+		Call CreateCounter()
+
+		' 最初のフレーム: what the Full-style rebuild draws, with text items left to their first sample
 		Dim objGraph As Graphics = Graphics.FromImage(m_bmpDraw)
 		objGraph.Clear(m_objStyleInfo.TransmitColor)
 		m_objResource.DrawBaseBitmap(objGraph, New Rectangle(0, 0, m_bmpDraw.Width, m_bmpDraw.Height))
+		For intCount As Integer = m_objStyleInfo.CounterInfo.Count - 1 To 0 Step -1
+			If m_objStyleInfo.CounterInfo(intCount).UseFlag _
+			   AndAlso (m_objStyleInfo.CounterInfo(intCount).Type And clsCounterInfoItem.CounterType.TEXT_MASK) = 0 Then
+				m_objResource.DrawBitmap(objGraph, intCount, m_objCounterValue(intCount).intImgID _
+										 , m_objStyleInfo.CounterInfo(intCount).ClipBaseRect.Location)
+			End If
+		Next
 		objGraph.Dispose()
 		Me.Invalidate()
 
-		' カウンター作成、値取得は1秒毎
-		Call CreateCounter()
+		' 値取得は1秒毎
 		m_objCounterThread = New System.Threading.Timer(AddressOf SetCounterValue_TimerProc, Nothing, 0, 1000)
 
 		' 描画は1秒にFrameNumberコマ
@@ -1102,7 +1111,7 @@ Partial Public Class frmMonitor
 							If dblBatteryInstans < 0 Then
 								' BatteryLifePercent is a fraction of 1. The result is capped at
 								' 100 so the gauge never passes full.
-								dblBatteryInstans = System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent * 100
+								dblBatteryInstans = BatteryStatus.BatteryLifePercent * 100
 								If dblBatteryInstans > 100 Then
 									dblBatteryInstans = 100
 								End If
