@@ -26,7 +26,9 @@ Public Class ControlsTests
         AddHandler ctlPalette.SelectColor, Sub(sender, e) lstColors.Add(e.clrColor.ToArgb())
 
         DirectCast(Member(ctlPalette, "btnColor63"), Button).PerformClick()
+        ' Space presses the button and clicks it on release, as a keyboard does.
         Invoke(Member(ctlPalette, "btnColor11"), "OnKeyDown", New KeyEventArgs(Keys.Space))
+        Invoke(Member(ctlPalette, "btnColor11"), "OnKeyUp", New KeyEventArgs(Keys.Space))
         Invoke(Member(ctlPalette, "btnColor18"), "OnKeyDown", New KeyEventArgs(Keys.Return))
         Invoke(Member(ctlPalette, "btnColor18"), "OnKeyDown", New KeyEventArgs(Keys.A))
 

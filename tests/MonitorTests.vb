@@ -112,6 +112,28 @@ Public Class MonitorTests
     End Sub
 
     <Test>
+    Public Sub EachItemIsSampledFromItsOwnCounter()
+        Dim lstInfo As List(Of clsCounterInfoItem) = m_frmMonitor.StyleInfo.CounterInfo
+        lstInfo(0).Type = clsCounterInfoItem.CounterType.USER_NOW
+        lstInfo(0).UserCounter = ""
+        lstInfo(2).Type = clsCounterInfoItem.CounterType.TEXT_DATE_YYYY
+        lstInfo(3).Type = clsCounterInfoItem.CounterType.TEXT_DISK_NOW
+        lstInfo(4).Type = clsCounterInfoItem.CounterType.DISK_AVE
+        Invoke(m_frmMonitor, "SetupMonitor")
+        Pump(1500)
+        StopSampling()
+        Pump(300)
+
+        ' A user counter with no path does not stop the items after it.
+        Assert.GreaterOrEqual(CDbl(CounterState(1, "dblCurrentValue")), 0.0)
+        Dim dblDisk As Double = CDbl(CounterState(3, "dblCurrentValue"))
+        Assert.IsTrue(dblDisk >= 0 AndAlso dblDisk <= 100, "disk {0}", dblDisk)
+        ' The disk average gauge shows the mean of its last 60 samples.
+        Dim dblHistory() As Double = DirectCast(CounterState(4, "dblCounterValue"), Double())
+        Assert.AreEqual(dblHistory.Sum() / 60 + 0.9, CDbl(CounterState(4, "dblCurrentValue")), 0.000001)
+    End Sub
+
+    <Test>
     Public Sub TextItemsPadSuppressAndNameTheirValues()
         Dim objCases(,) As Object = {
             {clsCounterInfoItem.CounterType.TEXT_SECOND, True, "[V]s", 5L, "05s"},
@@ -121,6 +143,9 @@ Public Class MonitorTests
             {clsCounterInfoItem.CounterType.TEXT_AMPM, True, "", 12L, "PM"},
             {clsCounterInfoItem.CounterType.TEXT_WEEK, True, "", 6L, "土"},
             {clsCounterInfoItem.CounterType.TEXT_MEM_VALUE, False, "[V]B", 54321L, "54.3KB"},
+            {clsCounterInfoItem.CounterType.TEXT_MEM_VALUE, False, "", 9999L, "9.99K"},
+            {clsCounterInfoItem.CounterType.TEXT_MEM_MAX, False, "", 50000000L, "50.0M"},
+            {clsCounterInfoItem.CounterType.TEXT_MEM_MAX, False, "", 1500000000L, "1.50G"},
             {clsCounterInfoItem.CounterType.TEXT_FIXED, True, "CPU", 1L, "CPU"}}
         For i As Integer = 0 To objCases.GetLength(0) - 1
             Dim objItem As New clsCounterInfoItem With {.Type = objCases(i, 0), .ZeroSuppress = objCases(i, 1), .Text = objCases(i, 2),

@@ -72,6 +72,8 @@ Public Class StyleFileTests
     <Test>
     Public Sub SavedStyleReadsBackWithSameInformationAndPixels()
         Dim objStyle As clsStyleInfo = MakeStyle()
+        ' The tray icon's bytes hold runs of more than 26 equal bytes, which the XML block packs.
+        objStyle.TaskTrayIcon = SystemIcons.Application
         Dim objResource As New clsMonitorResource(objStyle, MakeGroups())
         Dim strFile As String = Path.Combine(m_strDir, "test.jss")
 

@@ -556,13 +556,13 @@ Namespace BriviRen
                     GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C2)
                     GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C3)
 
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C1)
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C2)
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C3)
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C1)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKRD_NOW_C1)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKRD_NOW_C2)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKRD_NOW_C3)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKWR_NOW_C1)
 
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C2)
-                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISK_AVE_C3)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKWR_NOW_C2)
+                    GetCategoryList.Add(clsCounterInfoItem.CounterType.DISKWR_NOW_C3)
 
                 Case clsCounterInfoItem.CounterCategoryType.DATE_TYPE
                     GetCategoryList.Add(clsCounterInfoItem.CounterType.DATE_YEAR_YY)
@@ -822,13 +822,16 @@ Namespace BriviRen
                     End If
 
                     ' バッファにデータセット
-                    objSrcStream.Read(bytTempBuffer, 0, intCopySize)
+                    ' Read may return fewer bytes than asked; only those are written. At the end
+                    ' of the source it returns 0 and the copy stops short.
+                    intCopySize = objSrcStream.Read(bytTempBuffer, 0, intCopySize)
+                    If intCopySize <= 0 Then Exit While
 
                     ' データコピー
                     objDestStream.Write(bytTempBuffer, 0, intCopySize)
 
                     ' コピー残データサイズ設定
-                    intRemainDataSize -= 256
+                    intRemainDataSize -= intCopySize
 
                 End While
 
@@ -859,28 +862,29 @@ Namespace BriviRen
                     ' "999 ".
                     strTemp = Fix(lngValue).ToString + " "
                 Case lngValue < 10000
-                    ' For example, 1234 gives "1.23K".
-                    strTemp = String.Format("{0:0.00}", lngValue / 1000) + "K"
+                    ' Cut, not rounded, to the shown digits so that the text keeps its width. For
+                    ' example, 1234 gives "1.23K" and 9999 gives "9.99K".
+                    strTemp = String.Format("{0:0.00}", (lngValue \ 10) / 100) + "K"
                 Case lngValue < 100000
                     ' For example, 54321 gives "54.3K".
-                    strTemp = String.Format("{0:#0.0}", lngValue / 1000) + "K"
-                Case lngValue < 10000000
+                    strTemp = String.Format("{0:#0.0}", (lngValue \ 100) / 10) + "K"
+                Case lngValue < 1000000
                     ' For example, 123456 gives "123K", which is padded to " 123K".
                     strTemp = Fix(lngValue / 1000).ToString + "K"
+                Case lngValue < 10000000
+                    strTemp = String.Format("{0:0.00}", (lngValue \ 10000) / 100) + "M"
                 Case lngValue < 100000000
-                    strTemp = String.Format("{0:0.00}", lngValue / 10000000) + "M"
+                    strTemp = String.Format("{0:#0.0}", (lngValue \ 100000) / 10) + "M"
                 Case lngValue < 1000000000
-                    strTemp = String.Format("{0:#0.0}", lngValue / 10000000) + "M"
+                    strTemp = Fix(lngValue / 1000000).ToString + "M"
+                Case lngValue < 10000000000
+                    strTemp = String.Format("{0:0.00}", (lngValue \ 10000000) / 100) + "G"
                 Case lngValue < 100000000000
-                    strTemp = Fix(lngValue / 10000000).ToString + "M"
-                Case lngValue < 1000000000000
-                    strTemp = String.Format("{0:0.00}", lngValue / 10000000) + "G"
-                Case lngValue < 10000000000000
-                    strTemp = String.Format("{0:#0.0}", lngValue / 10000000) + "G"
-                ' At 1000000000000000 and above no case matches, so strTemp stays empty and only
+                    strTemp = String.Format("{0:#0.0}", (lngValue \ 100000000) / 10) + "G"
+                ' At 10000000000000 and above no case matches, so strTemp stays empty and only
                 ' padding is returned.
-                Case lngValue < 1000000000000000
-                    strTemp = Fix(lngValue / 100000000000).ToString + "G"
+                Case lngValue < 10000000000000
+                    strTemp = Fix(lngValue / 1000000000).ToString + "G"
             End Select
 
             If bZeroSuppress Then
@@ -947,11 +951,14 @@ Namespace BriviRen
                     ' 一つ前の対象と一致している
                     If strOld = strTemp Then
                         ' 対象の最大バイト数を超えているかどうか
+                        ' A full group ("z", 26 bytes) is flushed and this byte starts the next
+                        ' one, so it is not counted in the full group.
                         If intDataFixCnt >= 25 Then
                             bolBrk = True
+                        Else
+                            ' 同じ数を加算
+                            intDataFixCnt = intDataFixCnt + 1
                         End If
-                        ' 同じ数を加算
-                        intDataFixCnt = intDataFixCnt + 1
                     Else
                         bolBrk = True
                     End If

@@ -333,6 +333,7 @@ Namespace BriviRen
 
             ' Cloned rather than shared because the FontName, FontSize and FontStyle setters
             ' dispose the current font. A shared Font would be disposed under the other item.
+            objInfo.TextFont.Dispose()
             objInfo.TextFont = CType(Me.TextFont.Clone, Font)
 
             objInfo.FontColor = Me.FontColor

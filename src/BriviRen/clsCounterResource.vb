@@ -47,6 +47,8 @@ Namespace BriviRen
                 SetCounterBaseBitamp(objCounterInfo, objBaseBitmap, colBackColor)
                 SetCounterBitamp(objCounterInfo, objImageList, colBackColor)
             Catch ex As Exception
+                ' The caller never receives this object, so the bitmaps made so far go here.
+                Dispose()
                 Throw New ApplicationException(GetMessage("[JSL_E004L01]リソースデータ作成失敗"), ex)
             End Try
         End Sub
@@ -55,6 +57,7 @@ Namespace BriviRen
         Public Sub SetCounterBitamp(ByVal objCounterInfo As clsCounterInfoItem, ByVal objImageList As List(Of clsImageListItem), ByVal colBackColor As Color)
             Dim objImage As Bitmap = Nothing
             Dim objRegion As Region = Nothing
+            Dim objGraph As Graphics = Nothing
 
             Try
                 Dim nImageCnt As Integer = objImageList.Count
@@ -64,7 +67,7 @@ Namespace BriviRen
                 ' カウンタイメージ生成
                 m_objBmp = New Bitmap(m_szImgSize.Width * COL_PARTITION_CNT, m_szImgSize.Height * nColomCnt)
 
-                Dim objGraph As Graphics = Graphics.FromImage(m_objBmp)
+                objGraph = Graphics.FromImage(m_objBmp)
                 objGraph.Clear(colBackColor)
 
                 Dim bNeedsClip As Boolean
@@ -153,17 +156,20 @@ Namespace BriviRen
                 Catch ex As Exception
 
                 End Try
+
+                If Not IsNothing(objGraph) Then objGraph.Dispose()
             End Try
 
         End Sub
 
         Public Sub SetCounterBaseBitamp(ByVal objCounterInfo As clsCounterInfoItem, ByVal objBaseBmp As Bitmap, ByVal colBackColor As Color)
             Dim objRegion As Region = Nothing
+            Dim objGraph As Graphics = Nothing
 
             Try
                 ' The base image is a single cell, always drawn from ClipBaseRect.
                 m_objBaseBmp = New Bitmap(m_szImgSize.Width, m_szImgSize.Height)
-                Dim objGraph As Graphics = Graphics.FromImage(m_objBaseBmp)
+                objGraph = Graphics.FromImage(m_objBaseBmp)
                 objGraph.Clear(colBackColor)
 
                 Dim bNeedsClip As Boolean
@@ -198,6 +204,9 @@ Namespace BriviRen
             Catch ex As Exception
                 Throw New ApplicationException(GetMessage("[JSL_E004L07]ベースイメージ設定処理失敗"), ex)
 
+            Finally
+                If Not IsNothing(objRegion) Then objRegion.Dispose()
+                If Not IsNothing(objGraph) Then objGraph.Dispose()
             End Try
 
         End Sub

@@ -140,7 +140,8 @@ Namespace BriviRen
                 ' The resource section goes directly after the XML block, where ReadStyleFile
                 ' hands the stream to clsMonitorResource.
                 objResource.WriteResource(objFileStream)
-
+                ' Flushed here so that a write failure is reported, not lost in Close below.
+                objFileStream.Flush()
 
             Catch ex As Exception
                 Throw New ApplicationException(GetMessage("[JSL_E005L02]スタイルファイル保存失敗　ファイル名[{0}]", strFileName), ex)
@@ -216,6 +217,7 @@ Namespace BriviRen
                 Dim xs As New System.Xml.Serialization.XmlSerializer(GetType(clsProjectInfo))
                 objFileStream = New FileStream(strFileName, FileMode.Create, FileAccess.Write)
                 xs.Serialize(objFileStream, objProjectInfo)
+                objFileStream.Flush()
 
             Catch ex As Exception
                 Throw New ApplicationException(GetMessage("[JSL_E005L04]プロジェクトファイル保存失敗　ファイル名[{0}]", strFileName), ex)

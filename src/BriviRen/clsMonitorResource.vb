@@ -64,6 +64,9 @@ Public Partial Class clsMonitorResource
                 m_objBaseBmp.Dispose()
                 m_objBaseBmp = Nothing
             End If
+            For Each objRes As clsCounterResource In m_lstCountrRes
+                objRes.Dispose()
+            Next
             m_lstCountrRes.Clear()
 
             ' Select version

@@ -662,6 +662,8 @@ Public Class dlgCounter
             clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L08]「カウンタ参照」ボタンクリック処理失敗"), ex))
             MessageBox.Show(clsCommon.GetMessage("[JSL_E011005]\nカウンタの参照画面の表示に失敗しました。"), MODULE_NM, _
                MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            frmCounter.Dispose()
         End Try
 
     End Sub

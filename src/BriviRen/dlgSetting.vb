@@ -223,22 +223,23 @@ Public Class dlgSetting
             If intSelect < 0 Then Exit Sub
 
             'カウンタ編集ダイアログ呼出
-            Dim dlg As New dlgCounter
+            Using dlg As New dlgCounter
 
-            dlg.CounerList = m_objStyleInfo.CounterInfo
-            dlg.SelectIndex = intSelect
+                dlg.CounerList = m_objStyleInfo.CounterInfo
+                dlg.SelectIndex = intSelect
 
-            ' The counter list is taken back only when the user pressed OK and the counter dialog
-            ' reports a change.
-            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso dlg.ChageFlag Then
-                m_objStyleInfo.CounterInfo = dlg.CounerList
+                ' The counter list is taken back only when the user pressed OK and the counter dialog
+                ' reports a change.
+                If dlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso dlg.ChageFlag Then
+                    m_objStyleInfo.CounterInfo = dlg.CounerList
 
-                '変更フラグON
-                m_blnChangeFlag = True
+                    '変更フラグON
+                    m_blnChangeFlag = True
 
-                'カウンタ一覧再描画
-                DrawCounterList()
-            End If
+                    'カウンタ一覧再描画
+                    DrawCounterList()
+                End If
+            End Using
 
         Catch ex As Exception
             'ログ書込
@@ -282,20 +283,21 @@ Public Class dlgSetting
             End If
 
             'カウンタ編集ダイアログ呼出
-            Dim dlg As New dlgCounter
+            Using dlg As New dlgCounter
 
-            dlg.CounerList = m_objStyleInfo.CounterInfo
-            dlg.SelectIndex = intSelect
+                dlg.CounerList = m_objStyleInfo.CounterInfo
+                dlg.SelectIndex = intSelect
 
-            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso dlg.ChageFlag Then
-                m_objStyleInfo.CounterInfo = dlg.CounerList
+                If dlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso dlg.ChageFlag Then
+                    m_objStyleInfo.CounterInfo = dlg.CounerList
 
-                '変更フラグON
-                m_blnChangeFlag = True
+                    '変更フラグON
+                    m_blnChangeFlag = True
 
-                'カウンタ一覧再描画
-                DrawCounterList()
-            End If
+                    'カウンタ一覧再描画
+                    DrawCounterList()
+                End If
+            End Using
 
         Catch ex As Exception
             'ログ書込

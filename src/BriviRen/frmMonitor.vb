@@ -205,6 +205,9 @@ Partial Public Class frmMonitor
 				Call m_objDiskWrCounter.Dispose()
 				m_objDiskWrCounter = Nothing
 			End If
+			For Each objLanCounter As PerformanceCounter In New PerformanceCounter() {m_objLan1Receive, m_objLan1Send, m_objLan2Receive, m_objLan2Send}
+				If IsNothing(objLanCounter) = False Then Call objLanCounter.Dispose()
+			Next
 		Catch excp As Exception
 			' 何もしない
 		End Try
@@ -758,7 +761,10 @@ Partial Public Class frmMonitor
 							blnCalcFlg = True
 
 							'ユーザー設定カウンター値取得
-							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = m_objCounterValue(intCount).objPdhCouner.NextValue
+							' With no counter path there is no counter, and the sample stays 0.
+							If IsNothing(m_objCounterValue(intCount).objPdhCouner) = False Then
+								m_objCounterValue(intCount).dblCounterValue(m_intSecond) = m_objCounterValue(intCount).objPdhCouner.NextValue
+							End If
 
 							' ユーザーカウンター最大値設定方法
 							Select Case m_objStyleInfo.CounterInfo(intCount).UserCounterMaxValueFlag
@@ -839,7 +845,7 @@ Partial Public Class frmMonitor
 							dblWork = ((m_objCounterValue(intCount).dblCounterValue(m_intSecond) / _
 									   m_objCounterValue(intCount).dblMaxValue) _
 									  * 100) + 0.9
-						Case clsCounterInfoItem.CounterType.DISK_NOW, clsCounterInfoItem.CounterType.DISK_AVE _
+						Case clsCounterInfoItem.CounterType.DISK_NOW, clsCounterInfoItem.CounterType.TEXT_DISK_NOW _
 						   , clsCounterInfoItem.CounterType.DISK_NOW_C1, clsCounterInfoItem.CounterType.DISK_NOW_C2 _
 						   , clsCounterInfoItem.CounterType.DISK_NOW_C3
 							' HDD使用率
@@ -885,9 +891,9 @@ Partial Public Class frmMonitor
 							If dblHddUseRatio < 0 Then
 								dblHddUseRatio = m_objMemCounter.NextValue
 							End If
-							dblWork = dblHddUseRatio
 							' M単位→バイト単位へ
-							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblWork * (1024 * 1024)
+							dblWork = dblHddUseRatio * (1024 * 1024)
+							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblWork
 						Case clsCounterInfoItem.CounterType.TEXT_MEM_MAX
 							' メモリ最大値 (M単位→バイト単位へ)
 							dblWork = m_objCounterValue(intCount).dblMaxValue * (1024 * 1024)
@@ -1655,7 +1661,9 @@ Partial Public Class frmMonitor
 			End If
 
 			' 文字列描画
-			objGraph.DrawString(strDrawText, objCounter.TextFont, New SolidBrush(objCounter.FontColor), objCounter.ClipBaseRect)
+			Using objBrush As New SolidBrush(objCounter.FontColor)
+				objGraph.DrawString(strDrawText, objCounter.TextFont, objBrush, objCounter.ClipBaseRect)
+			End Using
 		Catch excp As Exception
 			' Rethrown with the text, value and position. tmrDraw_Tick catches it, shows the error
 			' once and stops drawing.
@@ -1962,8 +1970,9 @@ Partial Public Class frmMonitor
 	''' <remarks></remarks>
 	Private Sub mnuVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs _
 								 ) Handles mnuVersion.Click
-		Dim objVersion As New VersionInfo()
-		objVersion.ShowDialog()
+		Using objVersion As New VersionInfo()
+			objVersion.ShowDialog()
+		End Using
 	End Sub
 
 	''' <summary>

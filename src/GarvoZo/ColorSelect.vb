@@ -27,19 +27,20 @@ Public Class ColorSelect
 
     '選択ボタンを押した時
     Private Sub brnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles brnSelect.Click
-        Dim winColorSelect As New frmColorSelect
+        Using winColorSelect As New frmColorSelect
 
-        ' In control coordinates, y=21 is just below the 19-pixel label and the button's bottom
-        ' edge, so the dialog opens under the control.
-        winColorSelect.Location = Me.PointToScreen(New Point(0, 21))
-        winColorSelect.SelectColor = m_clrSelectColor
-        If winColorSelect.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-            m_clrSelectColor = winColorSelect.SelectColor
-            SetDisplay()
+            ' In control coordinates, y=21 is just below the 19-pixel label and the button's bottom
+            ' edge, so the dialog opens under the control.
+            winColorSelect.Location = Me.PointToScreen(New Point(0, 21))
+            winColorSelect.SelectColor = m_clrSelectColor
+            If winColorSelect.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+                m_clrSelectColor = winColorSelect.SelectColor
+                SetDisplay()
 
-            RaiseEvent ChangeSelectColor(Me, New ChangeSelectColor_Args(m_clrSelectColor))
+                RaiseEvent ChangeSelectColor(Me, New ChangeSelectColor_Args(m_clrSelectColor))
 
-        End If
+            End If
+        End Using
     End Sub
 
 

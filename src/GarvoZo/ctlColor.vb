@@ -140,8 +140,9 @@ Public Class ctlColor
     '//////////////////////////////////////////////////
     '文字色選択パレットのKeyDownプロシージャ
     Private Sub Button_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        ' Space or Return on a preset picks it the same way as a click.
-        If e.KeyCode = Keys.Space Or e.KeyCode = Keys.Return Then
+        ' Return on a preset picks it the same way as a click. Space is left to the button, which
+        ' clicks itself on it.
+        If e.KeyCode = Keys.Return Then
 
             Dim btn As Button = DirectCast(sender, Button)
 
@@ -165,17 +166,18 @@ Public Class ctlColor
     Private Sub btnElse_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btnElse.Click
 
-        Dim cdlgFont As New ColorDialog
-        cdlgFont.Color = m_clrColor
-        cdlgFont.FullOpen = True    'カスタムカラーを表示する
-        ' Cancel leaves the colour unchanged and raises no event.
-        If cdlgFont.ShowDialog(Me) = DialogResult.OK Then
-            m_clrColor = cdlgFont.Color
-            lblElse.BackColor = cdlgFont.Color
-            lblColor.BackColor = m_clrColor
-            lblRGB.Text = String.Format("R:{0:000} G:{1:000} B:{2:000}", m_clrColor.R, m_clrColor.G, m_clrColor.B)
-            RaiseEvent SelectColor(Me, New SelectColor_Args(m_clrColor))
-        End If
+        Using cdlgFont As New ColorDialog
+            cdlgFont.Color = m_clrColor
+            cdlgFont.FullOpen = True    'カスタムカラーを表示する
+            ' Cancel leaves the colour unchanged and raises no event.
+            If cdlgFont.ShowDialog(Me) = DialogResult.OK Then
+                m_clrColor = cdlgFont.Color
+                lblElse.BackColor = cdlgFont.Color
+                lblColor.BackColor = m_clrColor
+                lblRGB.Text = String.Format("R:{0:000} G:{1:000} B:{2:000}", m_clrColor.R, m_clrColor.G, m_clrColor.B)
+                RaiseEvent SelectColor(Me, New SelectColor_Args(m_clrColor))
+            End If
+        End Using
 
     End Sub
 

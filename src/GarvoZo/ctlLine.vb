@@ -115,7 +115,8 @@ Public Class ctlLine
     End Sub
 
     Private Sub Button_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = Keys.Space Or e.KeyCode = Keys.Enter Then
+        ' Space is left to the button, which clicks itself on it.
+        If e.KeyCode = Keys.Enter Then
             ' This duplicates Button_Click, so both must be kept in step.
             Select Case CType(CType(sender, Button).Tag, String)
                 Case "0"
@@ -189,11 +190,12 @@ Public Class ctlLine
 
     Private Sub picWidth_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picWidth.Paint
         If m_intLineWidth > 0 Then
-            Dim pen As New Pen(Color.Black, CType(m_intLineWidth, Single))
-            pen.DashStyle = m_intDashStyle
-            ' The line runs from x 50 to 120, clear of the label (x 3 to 45) and the spin box
-            ' (from x 128). At y 11 it sits in the middle of the 25-pixel box.
-            e.Graphics.DrawLine(pen, 50, 11, 120, 11)
+            Using pen As New Pen(Color.Black, CType(m_intLineWidth, Single))
+                pen.DashStyle = m_intDashStyle
+                ' The line runs from x 50 to 120, clear of the label (x 3 to 45) and the spin box
+                ' (from x 128). At y 11 it sits in the middle of the 25-pixel box.
+                e.Graphics.DrawLine(pen, 50, 11, 120, 11)
+            End Using
         End If
     End Sub
 
