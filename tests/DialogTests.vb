@@ -90,6 +90,17 @@ Public Class DialogTests
     End Sub
 
     <Test>
+    Public Sub DiskCategoryOffersEachDigitTypeOnce()
+        Dim dlg As dlgCounter = CounterDialog(0, Counter("Ones", clsCounterInfoItem.CounterCategoryType.TIME_TYPE, clsCounterInfoItem.CounterType.TIME_SECOND_C1))
+        DirectCast(Member(dlg, "cboCategoryType"), ComboBox).SelectedValue = CInt(clsCounterInfoItem.CounterCategoryType.DISK_TYPE)
+
+        Dim lstTypes As List(Of Integer) = DirectCast(Member(dlg, "cboCounterType"), ComboBox).Items.Cast(Of clsCboListItem)().Select(Function(objItem) CInt(objItem.Value)).ToList()
+        Assert.AreEqual(12, lstTypes.Distinct().Count())
+        Assert.AreEqual(12, lstTypes.Count)
+        Assert.Contains(CInt(clsCounterInfoItem.CounterType.DISKWR_NOW_C3), lstTypes)
+    End Sub
+
+    <Test>
     Public Sub FontAndColourGoToEveryOtherTextCounter()
         Dim dlg As dlgCounter = CounterDialog(0, Counter("Hour", clsCounterInfoItem.CounterCategoryType.TEXT_TYPE, clsCounterInfoItem.CounterType.TEXT_HOUR24),
                                               Counter("Minute", clsCounterInfoItem.CounterCategoryType.TEXT_TYPE, clsCounterInfoItem.CounterType.TEXT_MINUTE),
