@@ -45,11 +45,15 @@ Public Class StartupTests
         RunTool("xdotool", strKeys)
     End Sub
 
+    ' A click made while a just-shown window settles can be lost, so the menu is tried again.
     Private Sub CloseFromMenu(ByVal strWindow As String)
-        RunTool("xdotool", "mousemove --window " & strWindow & " 5 40 click 3")
-        Threading.Thread.Sleep(700)
-        RunTool("xdotool", "key Up Return")
-        Assert.IsTrue(m_objApp.WaitForExit(10000), "the program did not end")
+        For intTry As Integer = 1 To 3
+            RunTool("xdotool", "mousemove --window " & strWindow & " 5 40 click 3")
+            Threading.Thread.Sleep(700)
+            RunTool("xdotool", "key Up Return")
+            If m_objApp.WaitForExit(5000) Then Return
+        Next
+        Assert.Fail("the program did not end")
     End Sub
 
     Private Function ReadSettings() As BrameLia.clsSetting
