@@ -296,28 +296,29 @@ Partial Public Class frmMonitor
 	''' <remarks></remarks>
 	Private Sub mnuSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Try
-			Dim dlg As New dlgSetting
-			dlg.StyleInfo = m_objStyleInfo
-			dlg.StyleFileName = m_strStyleFileName
-			dlg.DrawBeforeClear = m_blnDrawBeforeClear
-			' Cancel changes nothing.
-			If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
-				Exit Sub
-			End If
+			Using dlg As New dlgSetting
+				dlg.StyleInfo = m_objStyleInfo
+				dlg.StyleFileName = m_strStyleFileName
+				dlg.DrawBeforeClear = m_blnDrawBeforeClear
+				' Cancel changes nothing.
+				If dlg.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+					Exit Sub
+				End If
 
-			m_blnDrawBeforeClear = dlg.DrawBeforeClear
-			' A resource is returned only when another style was read.
-			If IsNothing(dlg.Resource) = False Then
-				m_objResource.Dispose()
-				m_objResource = dlg.Resource
-				m_strStyleFileName = dlg.StyleFileName
-			End If
-			m_objStyleInfo = dlg.StyleInfo
-			If dlg.ChangeFlag Then
-				Using objFileMgr As New clsFileManager
-					objFileMgr.SaveStyleFile(m_strStyleFileName, m_objStyleInfo, m_objResource)
-				End Using
-			End If
+				m_blnDrawBeforeClear = dlg.DrawBeforeClear
+				' A resource is returned only when another style was read.
+				If IsNothing(dlg.Resource) = False Then
+					m_objResource.Dispose()
+					m_objResource = dlg.Resource
+					m_strStyleFileName = dlg.StyleFileName
+				End If
+				m_objStyleInfo = dlg.StyleInfo
+				If dlg.ChangeFlag Then
+					Using objFileMgr As New clsFileManager
+						objFileMgr.SaveStyleFile(m_strStyleFileName, m_objStyleInfo, m_objResource)
+					End Using
+				End If
+			End Using
 
 			Call SetupMonitor()
 			RaiseEvent OnChangeSetting()
