@@ -837,7 +837,7 @@ Namespace BriviRen
 
             Catch ex As Exception
                 ' ストリームコピー失敗
-                Throw New ApplicationException(GetMessage("[JSL_E001L01]ストリームコピー失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E001L01), ex)
 
             End Try
 
@@ -1011,7 +1011,7 @@ Namespace BriviRen
 
             Catch ex As Exception
                 ' データ変換処理に失敗しました。
-                Throw New ApplicationException(GetMessage("[JSL_E001L02]ストリーム⇒文字列変換処理失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E001L02), ex)
 
             End Try
 
@@ -1077,7 +1077,7 @@ Namespace BriviRen
 
             Catch ex As Exception
                 ' データ変換処理に失敗しました
-                Throw New ApplicationException(GetMessage("[JSL_E001L03]文字列⇒ストリーム変換処理失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E001L03), ex)
 
             End Try
 

@@ -49,7 +49,7 @@ Namespace BriviRen
             Catch ex As Exception
                 ' The caller never receives this object, so the bitmaps made so far go here.
                 Dispose()
-                Throw New ApplicationException(GetMessage("[JSL_E004L01]リソースデータ作成失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L01), ex)
             End Try
         End Sub
 
@@ -137,7 +137,7 @@ Namespace BriviRen
                 Next
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E004L06]カウンタリソースデータ作成失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L06), ex)
             Finally
                 Try
                     If Not IsNothing(objImage) Then
@@ -202,7 +202,7 @@ Namespace BriviRen
                 objGraph.DrawImage(objBaseBmp, New Rectangle(0, 0, m_szImgSize.Width, m_szImgSize.Height), objCounterInfo.ClipBaseRect, GraphicsUnit.Pixel)
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E004L07]ベースイメージ設定処理失敗"), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L07), ex)
 
             Finally
                 If Not IsNothing(objRegion) Then objRegion.Dispose()
@@ -228,7 +228,7 @@ Namespace BriviRen
                     Return New Region(objPath)
                 End Using
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E004L05]クリップRegion作成処理失敗　OffsetX[{0}]　OffsetY[{1}]", offsetX, offsetY), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L05, offsetX, offsetY), ex)
             End Try
         End Function
 
@@ -262,7 +262,7 @@ Namespace BriviRen
                 m_objBaseBmp.MakeTransparent(objColor)
                 m_objBmp.MakeTransparent(objColor)
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E004L03]透過色設定失敗　設定色[{0}]", objColor.ToString), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L03, objColor.ToString), ex)
             End Try
         End Sub
 
@@ -285,7 +285,7 @@ Namespace BriviRen
                 End If
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E004L04]ビットマップ描画失敗　ＩＤ[{0}]　位置[{1}]　サイズ[{2}]", nId, ptPos.ToString(), m_szImgSize.ToString()), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E004L04, nId, ptPos.ToString(), m_szImgSize.ToString()), ex)
 
             End Try
         End Sub

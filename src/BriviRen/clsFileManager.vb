@@ -51,7 +51,7 @@ Namespace BriviRen
                 objFileStream.Read(btBuffer, 0, 7)
                 Dim strHeader As String = System.Text.Encoding.ASCII.GetString(btBuffer, 0, 3)
                 If strHeader <> FILE_HEADER Then
-                    Throw New ApplicationException(GetMessage("[JSL_E005L05]スタイルファイル読込処理失敗（ファイル識別子が一致しません） ファイル名[{0}]", strFileName))
+                    Throw New ApplicationException(GetMessage(modMessage.JSL_E005L05, strFileName))
                 End If
 
                 Dim nLength As Integer = BitConverter.ToInt32(btBuffer, 3)
@@ -77,7 +77,7 @@ Namespace BriviRen
                 Throw ex
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E005L01]スタイルファイル読込失敗　ファイル名[{0}]", strFileName), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E005L01, strFileName), ex)
 
             Finally
                 Try
@@ -144,7 +144,7 @@ Namespace BriviRen
                 objFileStream.Flush()
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E005L02]スタイルファイル保存失敗　ファイル名[{0}]", strFileName), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E005L02, strFileName), ex)
 
             Finally
                 Try
@@ -184,7 +184,7 @@ Namespace BriviRen
                 Return objProjectInfo
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E005L03]プロジェクトファイル読込失敗　ファイル名[{0}]", strFileName), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E005L03, strFileName), ex)
 
             Finally
                 Try
@@ -220,7 +220,7 @@ Namespace BriviRen
                 objFileStream.Flush()
 
             Catch ex As Exception
-                Throw New ApplicationException(GetMessage("[JSL_E005L04]プロジェクトファイル保存失敗　ファイル名[{0}]", strFileName), ex)
+                Throw New ApplicationException(GetMessage(modMessage.JSL_E005L04, strFileName), ex)
 
             Finally
                 Try

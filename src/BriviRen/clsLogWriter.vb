@@ -131,7 +131,7 @@ Public Class clsLogWriter
             End Try
             objFs = Nothing
             Throw New ApplicationException( _
-                clsCommon.GetMessage("[JSL_E002L01]ファイルロックオープンエラー ファイル名[{0}]", strFileName), ex)
+                clsCommon.GetMessage(modMessage.JSL_E002L01, strFileName), ex)
 
         End Try
 

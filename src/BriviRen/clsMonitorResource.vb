@@ -52,7 +52,7 @@ Public Partial Class clsMonitorResource
             SetTransparentColor(objStyleInfo.TransmitColor)
 
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L01]リソースデータ作成失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E003L01), ex)
         End Try
 
     End Sub
@@ -86,7 +86,7 @@ Public Partial Class clsMonitorResource
         Catch ex As ApplicationException
             Throw ex
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L02]リソースファイル読込処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E003L02), ex)
         Finally
             ' The stream is closed on every path, including success.
             Try
@@ -189,7 +189,7 @@ Public Partial Class clsMonitorResource
             Next
 
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L03]リソースファイル書込処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E003L03), ex)
         Finally
             Try
                 ' A stream is left here only when a write failed part-way.
@@ -220,7 +220,7 @@ Public Partial Class clsMonitorResource
             Next
 
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L06]Ver.1.0.1 リソースデータ読込処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E003L06), ex)
         End Try
 
     End Sub
@@ -241,7 +241,7 @@ Public Partial Class clsMonitorResource
             Next
 
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E003L07]Ver.1.0.2 リソースデータ読込処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E003L07), ex)
         End Try
 
     End Sub
@@ -310,7 +310,7 @@ Public Partial Class clsMonitorResource
             End If
         Catch ex As Exception
             Throw New ApplicationException( _
-                clsCommon.GetMessage("[JSL_E003L04]透過色設定失敗　設定色[{0}]", objColor.ToString), ex)
+                clsCommon.GetMessage(modMessage.JSL_E003L04, objColor.ToString), ex)
         End Try
 
     End Sub
@@ -326,7 +326,7 @@ Public Partial Class clsMonitorResource
             m_lstCountrRes.Item(intCounterIndex).DrawBitmap(objGraph, nImageID, ptPos)
         Catch ex As Exception
             Throw New ApplicationException( _
-                clsCommon.GetMessage("[JSL_E003L05]ビットマップ描画失敗　カウンタＩＤ[{0}] ＩＤ[{1}]　位置[{2}]", intCounterIndex, nImageID, ptPos.ToString), ex)
+                clsCommon.GetMessage(modMessage.JSL_E003L05, intCounterIndex, nImageID, ptPos.ToString), ex)
         End Try
 
     End Sub
@@ -345,7 +345,7 @@ Public Partial Class clsMonitorResource
                                GraphicsUnit.Pixel)
         Catch ex As Exception
             Throw New ApplicationException( _
-                clsCommon.GetMessage("[JSL_E003L09]ベースビットマップ描画失敗　位置[{0}]", rcClipRect.ToString), ex)
+                clsCommon.GetMessage(modMessage.JSL_E003L09, rcClipRect.ToString), ex)
         End Try
 
     End Sub

@@ -140,8 +140,8 @@ Public Class dlgCounter
             DisplayDraw()
 
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L01]画面ロードイベント処理失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011001]\nカウンタ編集画面の表示に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L01), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011001), MODULE_NM, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
@@ -217,7 +217,7 @@ Public Class dlgCounter
             End If
 
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E011L02]画面描画処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L02), ex)
         End Try
     End Sub
 
@@ -406,8 +406,8 @@ Public Class dlgCounter
             DisplayDraw()
 
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L03]「前カウンタ移動」ボタンクリック失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011002]\n前カウンタ移動に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L03), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011002), MODULE_NM, _
                 MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -435,8 +435,8 @@ Public Class dlgCounter
             DisplayDraw()
 
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L04]「次カウンタ移動」ボタンクリック失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011003]\n次カウンタ移動に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L04), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011003), MODULE_NM, _
                MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -544,7 +544,7 @@ Public Class dlgCounter
 
             End With
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E011L05]データ設定処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L05), ex)
         End Try
     End Sub
 
@@ -556,7 +556,7 @@ Public Class dlgCounter
         Try
             'カウンタ名
             If txtCounterName.Text.Trim = "" Then
-                MessageBox.Show(clsCommon.GetMessage("[JSL_W011001]\nカウンタ名を入力してください"), MODULE_NM, _
+                MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011001), MODULE_NM, _
                     MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtCounterName.Focus()
                 Return False
@@ -564,7 +564,7 @@ Public Class dlgCounter
 
             'カウンタタイプ
             If cboCategoryType.Enabled And cboCounterType.Text.Trim = "" Then
-                MessageBox.Show(clsCommon.GetMessage("[JSL_W011007]\nカウンタタイプを選択してください。"), MODULE_NM, _
+                MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011007), MODULE_NM, _
                     MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 txtCounterName.Focus()
                 Return False
@@ -574,7 +574,7 @@ Public Class dlgCounter
             If cboCategoryType.SelectedValue = clsCounterInfoItem.CounterCategoryType.USER_TYPE Then
                 'カウンタ
                 If txtUserCounter.Text.Trim = "" Then
-                    MessageBox.Show(clsCommon.GetMessage("[JSL_W011003]\nカウンタ名を入力してください。"), MODULE_NM, _
+                    MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011003), MODULE_NM, _
                         MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     txtUserCounter.Focus()
                     Return False
@@ -582,14 +582,14 @@ Public Class dlgCounter
 
                 If cboUserMaxValueFlag.SelectedValue = clsCounterInfoItem.MaxValueFlag.FIXED Then
                     If txtUserMaxValue.Text.Trim = "" Then
-                        MessageBox.Show(clsCommon.GetMessage("[JSL_W011004]\n最大値を入力してください。"), MODULE_NM, _
+                        MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011004), MODULE_NM, _
                             MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         txtUserMaxValue.Focus()
                         Return False
                     End If
 
                     If Not IsNumeric(txtUserMaxValue.Text) Then
-                        MessageBox.Show(clsCommon.GetMessage("[JSL_W011005]\n最大値を数値で入力してください。"), MODULE_NM, _
+                        MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011005), MODULE_NM, _
                             MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         txtUserMaxValue.Focus()
                         Return False
@@ -600,7 +600,7 @@ Public Class dlgCounter
                     ' IsNumeric but makes CInt throw an OverflowException, which is rethrown
                     ' below.
                     If CInt(txtUserMaxValue.Text) <= 0 Then
-                        MessageBox.Show(clsCommon.GetMessage("[JSL_W011006]\n最大値は１以上の値を入力してください。"), MODULE_NM, _
+                        MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_W011006), MODULE_NM, _
                             MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         txtUserMaxValue.Focus()
                         Return False
@@ -611,7 +611,7 @@ Public Class dlgCounter
 
             Return True
         Catch ex As Exception
-            Throw New ApplicationException(clsCommon.GetMessage("[JSL_E011L06]入力チェック処理失敗"), ex)
+            Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L06), ex)
         End Try
 
     End Function
@@ -637,8 +637,8 @@ Public Class dlgCounter
             DialogResult = DialogResult.OK
 
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L07]「ＯＫ」ボタンクリック処理失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011004]\n変更内容の保存に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L07), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011004), MODULE_NM, _
                 MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             DialogResult = DialogResult.Cancel
@@ -659,8 +659,8 @@ Public Class dlgCounter
                 txtUserCounter.Text = frmCounter.CounterQuery
             End If
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L08]「カウンタ参照」ボタンクリック処理失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011005]\nカウンタの参照画面の表示に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L08), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011005), MODULE_NM, _
                MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             frmCounter.Dispose()
@@ -692,8 +692,8 @@ Public Class dlgCounter
                 lblFont.Font = FontDialog1.Font
             End If
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L09]「フォント」ボタンクリック処理失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011006]\nフォントの指定に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L09), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011006), MODULE_NM, _
                MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -706,7 +706,7 @@ Public Class dlgCounter
             ' Applies the preview font and colour to every other item whose stored type has
             ' TEXT_MASK set. The current item is skipped because SetData writes it. The changes go
             ' straight into the working list before OK is pressed.
-            If MessageBox.Show(clsCommon.GetMessage("このカウンタのフォントを全てのカウンタに設定してもよろしいですか？"), MODULE_NM, _
+            If MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_I011001), MODULE_NM, _
                   MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 'ループ
                 For i As Integer = 0 To m_objCounterList.Count - 1
@@ -728,8 +728,8 @@ Public Class dlgCounter
                 Next
             End If
         Catch ex As Exception
-            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage("[JSL_E011L11]「全て」ボタンクリック処理失敗"), ex))
-            MessageBox.Show(clsCommon.GetMessage("[JSL_E011008]\n全てのカウンタにフォント設定処理に失敗しました。"), MODULE_NM, _
+            clsLogWriter.WriteExceptionLog(New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E011L11), ex))
+            MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E011008), MODULE_NM, _
              MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -146,10 +146,10 @@ Public Class dlgSetting
 
         Catch ex As Exception
             'ログ書込
-            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L01]画面ロードイベント処理失敗")), ex))
+            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L01)), ex))
 
             'エラーメッセージ
-            MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013001]\n設定編集画面の表示に失敗しました。")), _
+            MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013001)), _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
@@ -193,7 +193,7 @@ Public Class dlgSetting
 
         Catch ex As Exception
             ' No message is shown here. The calling handler logs the error and tells the user.
-            Throw New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L02]カウンタリスト描画失敗")), ex)
+            Throw New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L02)), ex)
         End Try
 
     End Sub
@@ -243,10 +243,10 @@ Public Class dlgSetting
 
         Catch ex As Exception
             'ログ書込
-            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L03]カウンタ一覧ダブルクリック処理失敗")), ex))
+            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L03)), ex))
 
             'エラーメッセージ
-            MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013002]\n変更内容の保存に失敗しました。")), _
+            MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013002)), _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
@@ -274,7 +274,7 @@ Public Class dlgSetting
 
             'カウンタ選択チェック
             If intSelect < 0 Then
-                MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_W013003]\n編集するカウンタが選択されていません。")), _
+                MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_W013003)), _
                                 MODULE_NM, _
                                 MessageBoxButtons.OK, _
                                 MessageBoxIcon.Exclamation)
@@ -301,10 +301,10 @@ Public Class dlgSetting
 
         Catch ex As Exception
             'ログ書込
-            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L04]「編集」ボタンクリック処理失敗")), ex))
+            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L04)), ex))
 
             'エラーメッセージ
-            MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013003]\n変更内容の保存に失敗しました。")), _
+            MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013003)), _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
@@ -355,7 +355,7 @@ Public Class dlgSetting
 
                 '対応バージョンチェック
                 If Not objStyle.CheckSupportVersion Then
-                    MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013004]\n指定されたスタイルファイルのバージョンに対応していません。")), _
+                    MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013004)), _
                                     MODULE_NM, _
                                     MessageBoxButtons.OK, _
                                     MessageBoxIcon.Warning)
@@ -393,10 +393,10 @@ Public Class dlgSetting
 
         Catch ex As Exception
             'ログ書込
-            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L05]「スタイル読込」ボタンクリック処理失敗")), ex))
+            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L05)), ex))
 
             'エラーメッセージ
-            MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013005]\nスタイルファイルの読込に失敗しました。")), _
+            MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013005)), _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
@@ -467,10 +467,10 @@ Public Class dlgSetting
 
         Catch ex As Exception
             'ログ書込
-            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage("[JSL_E013L06]「ＯＫ」ボタンクリック処理失敗")), ex))
+            clsLogWriter.WriteExceptionLog(New ApplicationException(CStr(clsCommon.GetMessage(modMessage.JSL_E013L06)), ex))
 
             'エラーメッセージ
-            MessageBox.Show(CStr(clsCommon.GetMessage("[JSL_E013006]\n変更内容の保存に失敗しました。")), _
+            MessageBox.Show(CStr(clsCommon.GetMessage(modMessage.JSL_E013006)), _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Error)
@@ -513,7 +513,7 @@ Public Class dlgSetting
         If chkDrawClear.Checked And Not m_blnDrawBeforeFlag Then
             ' Shown only when the box becomes checked while the stored flag is off. The stored
             ' flag changes only at OK, so checking the box again shows the message again.
-            MessageBox.Show("このチェックをＯＮにすると表示がちらつく場合があります。", _
+            MessageBox.Show(modMessage.JSL_I013001, _
                             MODULE_NM, _
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Information)

@@ -228,10 +228,10 @@ Partial Public Class frmMonitor
 			Call SetupMonitor()
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L01]画面ロードイベント処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L01) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014001]\nSample Monitor SC の起動に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014001) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -324,10 +324,10 @@ Partial Public Class frmMonitor
 			RaiseEvent OnChangeSetting()
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L10]メニュー「設定」ボタンクリック処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L10) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014007]\n変更内容の保存に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014007) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -703,7 +703,7 @@ Partial Public Class frmMonitor
 		Catch excp As Exception
 			' Only logged, so a failure leaves m_objCounterValue partly set up.
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L02]カウンター作成処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L02) _
 					   , excp))
 		End Try
 	End Sub
@@ -1349,7 +1349,7 @@ Partial Public Class frmMonitor
 			m_intSecond += 1
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L03]カウンター値取得タイマーイベント処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L03) _
 					   , excp))
 		End Try
 	End Sub
@@ -1536,10 +1536,10 @@ Partial Public Class frmMonitor
 			tmrDraw.Enabled = True
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L04]画面描画タイマーイベント処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L04) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014002]\n画面の描画に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014002) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 			tmrDraw.Enabled = False
 		Finally
@@ -1668,7 +1668,7 @@ Partial Public Class frmMonitor
 		Catch excp As Exception
 			' Rethrown with the text, value and position. tmrDraw_Tick catches it, shows the error
 			' once and stops drawing.
-			Throw New ApplicationException(clsCommon.GetMessage("[JSL_E014L12]テキスト描画失敗　テキスト[{0}]　値[{1}]　位置[{2}]", _
+			Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L12, _
 									objCounter.Text, CStr(lngValue), objCounter.ClipBaseRect.ToString), excp)
 		End Try
 	End Sub
@@ -1783,10 +1783,10 @@ Partial Public Class frmMonitor
 
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L05]マウス移動イベント処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L05) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014003]\nマウス移動イベント処理に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014003) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -1815,10 +1815,10 @@ Partial Public Class frmMonitor
 			End If
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					  New ApplicationException(clsCommon.GetMessage("[JSL_E014L06]マウスホイール回転イベント処理失敗") _
+					  New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L06) _
 					  , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014004]\nマウスホイール回転イベント処理に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014004) _
 			 , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -1860,7 +1860,7 @@ Partial Public Class frmMonitor
 			' 存在しない場合は"-1"が返る
 			Return intCounter
 		Catch excp As Exception
-			Throw New ApplicationException(clsCommon.GetMessage("[JSL_E014L07]カウンタＩＤ取得処理失敗　X:[{0}]　Y:[{1}]", _
+			Throw New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L07, _
 												  CStr(nX), CStr(nY)), excp)
 		End Try
 	End Function
@@ -1894,10 +1894,10 @@ Partial Public Class frmMonitor
 			End If
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L08]画面描画処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L08) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014005]\n画面の描画に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014005) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -1927,10 +1927,10 @@ Partial Public Class frmMonitor
 			MessageBox.Show("まだヘルプを作っていません。 m(＿ ＿；)m　もうしばらく待ってね。", MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Information)
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L09]メニュー「ヘルプ」処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L09) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014006]\nヘルプの表示に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014006) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
@@ -1955,10 +1955,10 @@ Partial Public Class frmMonitor
 			RaiseEvent OnChangeSetting()
 		Catch excp As Exception
 			Call clsLogWriter.WriteExceptionLog( _
-					   New ApplicationException(clsCommon.GetMessage("[JSL_E014L11]メニュー「最前面表示」ボタンクリック処理失敗") _
+					   New ApplicationException(clsCommon.GetMessage(modMessage.JSL_E014L11) _
 					   , excp))
 			' メッセージ表示
-			MessageBox.Show(clsCommon.GetMessage("[JSL_E014008]\n最前面表示に失敗しました。") _
+			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014008) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 		End Try
 	End Sub
