@@ -166,9 +166,9 @@ Public Class dlgCounter
 
                 '表示モードかカウンタ選択中の場合
                 If m_blnMonitorMode Then
-                    ' In monitor mode, a stored type with bit 16 or 32 set locks the category
-                    ' combo. Outside monitor mode, its Enabled state is not changed here.
-                    If ((CInt(.Type) And 32) Or (CInt(.Type) And 16)) <> 0 Then
+                    ' In monitor mode, a stored type with TEXT_MASK or CUSTUM_MASK set locks the
+                    ' category combo. Outside monitor mode, its Enabled state is not changed here.
+                    If ((CInt(.Type) And clsCounterInfoItem.CounterType.TEXT_MASK) Or (CInt(.Type) And clsCounterInfoItem.CounterType.CUSTUM_MASK)) <> 0 Then
                         cboCategoryType.Enabled = False
                     Else
                         cboCategoryType.Enabled = True
@@ -330,11 +330,11 @@ Public Class dlgCounter
                     '一列、二列、三列指定
 
                     'データ
-                    If ((CInt(strCounterType) And 2) Or _
-                        (CInt(strCounterType) And 4) Or _
-                        (CInt(strCounterType) And 8)) <> 0 Then
-                        ' A candidate is accepted if it has bit 2, 4 or 8 set, whichever of the
-                        ' three column masks the stored type carries.
+                    If ((CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN1_MASK) Or _
+                        (CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN2_MASK) Or _
+                        (CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN3_MASK)) <> 0 Then
+                        ' A candidate is accepted if it has any of the three column masks set,
+                        ' whichever of them the stored type carries.
                         objLst.Add(New clsCboListItem(strCounterType, clsCommon.CounterTypeToName(strCounterType)))
                     End If
                 ElseIf (intType And clsCounterInfoItem.CounterType.TEXT_MASK) <> 0 Then

@@ -1391,8 +1391,8 @@ Partial Public Class frmMonitor
 					' 表示値と現在の値が違うとき
 					If m_objCounterValue(intCount).dblDisplayValue <> m_objCounterValue(intCount).dblCurrentValue Then
 						' 文字表示、0-9か？
-						If (CInt(m_objStyleInfo.CounterInfo(intCount).Type) And 32) _
-						   Or (CInt(m_objStyleInfo.CounterInfo(intCount).Type) >= 16777216) Then
+						If (CInt(m_objStyleInfo.CounterInfo(intCount).Type) And clsCounterInfoItem.CounterType.TEXT_MASK) _
+						   Or (CInt(m_objStyleInfo.CounterInfo(intCount).Type) >= clsCounterInfoItem.CounterType.LOOP_COUNTER) Then
 							' These types jump straight to the new value without animation.
 							m_objCounterValue(intCount).dblDisplayValue = m_objCounterValue(intCount).dblCurrentValue
 						Else
