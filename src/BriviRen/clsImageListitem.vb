@@ -23,7 +23,7 @@ Public Class clsImageListItem
     End Sub
 
 
-#Region "ÉvÉçÉpÉeÉB"
+#Region "プロパティ"
 
     Public Property ID() As Integer
         Get
@@ -81,7 +81,7 @@ Public Class clsImageGropuItem
     End Sub
 
 
-#Region "ÉvÉçÉpÉeÉB"
+#Region "プロパティ"
 
     Public Property GroupName() As String
         Get

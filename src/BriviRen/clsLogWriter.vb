@@ -81,9 +81,6 @@ Public Class clsLogWriter
             Return True
 
         Catch ex As Exception
-            Try
-            Catch exInner As Exception
-            End Try
             Return False
         End Try
 
@@ -173,9 +170,9 @@ Public Class clsLogWriter
     End Sub
 
     '--------------------------------------------------------------------------------------------------------------------------
-    ' Check flle size (using file stream)
+    ' Check file size (using file stream)
     ' Input : ""First argument""     Log file name
-    'Â        : ""Second arguments""   File stream
+    '       : ""Second arguments""   File stream
     ' Output: ""None""
     '--------------------------------------------------------------------------------------------------------------------------
     Private Shared Function CheckFileSize(ByVal strLogFileName As String, _
@@ -212,9 +209,6 @@ Public Class clsLogWriter
             Return True
 
         Catch ex As Exception
-            Try
-            Catch exInner As Exception
-            End Try
             Return False
         Finally
             Try
@@ -372,16 +366,14 @@ Public Class clsLogWriter
                 Dim strWk As String
                 ' A missing TargetSite leaves an empty field, so the column count stays the same.
                 If IsNothing(exLoop.TargetSite) Then
-                    Dim tmpLog As String = Format(logDateTime, "yyyy/MM/dd HH:mm:ss.fff") & ",," & _
-                                           exLoop.Source & "," & _
-                                           exLoop.Message
-                    strWk = tmpLog
+                    strWk = Format(logDateTime, "yyyy/MM/dd HH:mm:ss.fff") & ",," & _
+                            exLoop.Source & "," & _
+                            exLoop.Message
                 Else
-                    Dim tmpLog As String = Format(logDateTime, "yyyy/MM/dd HH:mm:ss.fff") & "," & _
-                                           exLoop.TargetSite.ToString & "," & _
-                                           exLoop.Source & "," & _
-                                           exLoop.Message
-                    strWk = tmpLog
+                    strWk = Format(logDateTime, "yyyy/MM/dd HH:mm:ss.fff") & "," & _
+                            exLoop.TargetSite.ToString & "," & _
+                            exLoop.Source & "," & _
+                            exLoop.Message
                 End If
                 ' Inserting at 0 writes the innermost exception first and the outermost last.
                 arrLog.Insert(0, strWk.Replace(vbCrLf, vbTab))
@@ -398,7 +390,7 @@ Public Class clsLogWriter
                     strWrtBuf(i) = CStr(arrLog.Item(i))
                 Next
 
-                ' Error log ¤Ë½ÐÎÏ
+                ' Error log に出力
                 Try
                     WriteErrorLog(strWrtBuf)
                 Catch ex As Exception
@@ -407,9 +399,6 @@ Public Class clsLogWriter
             End If
 
         Catch ex As Exception
-            Try
-            Catch exInner As Exception
-            End Try
         Finally
             Try
                 If IsNothing(arrLog) = False Then
