@@ -125,7 +125,6 @@ Public Class frmStartup
            (rect.X + rect.Width) < (m_objSettings.WindowsPos.X - 30) Or _
            (rect.Y + rect.Height) < (m_objSettings.WindowsPos.Y - 30) Then
           .TopMost = False
-          .TopMost = False
         Else
           .TopMost = m_objSettings.TopMost
           .Location = m_objSettings.WindowsPos

@@ -567,12 +567,12 @@ Partial Public Class frmMonitor
 							If m_objStyleInfo.CounterInfo(intCount).ImageCount = 12 Then
 								m_objCounterValue(intCount).dblMaxValue = 11
 							Else
-								Dim dblDummy As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
+								Dim dblImageCount As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
 								' This simplifies to 12 - 12/n for n images, so n = 12 gives 11,
 								' the same as the branch above. With n = 24 the max is 11.5 and
 								' the frame is Fix(value * 23 / 11.5), so each image covers half
 								' an hour. 11:59 (value 11.9996) lands on image 23.
-								m_objCounterValue(intCount).dblMaxValue = 12 - (1 / (dblDummy - (dblDummy / 12 * 11)))
+								m_objCounterValue(intCount).dblMaxValue = 12 - (1 / (dblImageCount - (dblImageCount / 12 * 11)))
 							End If
 						Case clsCounterInfoItem.CounterType.TIME_HOUR24
 							' 時
@@ -580,10 +580,10 @@ Partial Public Class frmMonitor
 							If m_objStyleInfo.CounterInfo(intCount).ImageCount = 24 Then
 								m_objCounterValue(intCount).dblMaxValue = 23
 							Else
-								Dim dblDummy As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
+								Dim dblImageCount As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
 								' Same rule on a 24-hour cycle, 24 - 24/n. For n = 48 the max is
 								' 23.5 and each image covers half an hour.
-								m_objCounterValue(intCount).dblMaxValue = 24 - (1 / (dblDummy - (dblDummy / 24 * 23)))
+								m_objCounterValue(intCount).dblMaxValue = 24 - (1 / (dblImageCount - (dblImageCount / 24 * 23)))
 							End If
 						Case clsCounterInfoItem.CounterType.TIME_MINUTE, clsCounterInfoItem.CounterType.TIME_SECOND
 							' 分・秒
@@ -591,10 +591,10 @@ Partial Public Class frmMonitor
 							If m_objStyleInfo.CounterInfo(intCount).ImageCount = 60 Then
 								m_objCounterValue(intCount).dblMaxValue = 59
 							Else
-								Dim dblDummy As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
+								Dim dblImageCount As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
 								' 60 - 60/n. With n = 12 the max is 55, so the frame is Fix(value
 								' / 5) and each image covers five units.
-								m_objCounterValue(intCount).dblMaxValue = 60 - (1 / (dblDummy - (dblDummy / 60 * 59)))
+								m_objCounterValue(intCount).dblMaxValue = 60 - (1 / (dblImageCount - (dblImageCount / 60 * 59)))
 							End If
 						Case clsCounterInfoItem.CounterType.TIME_HOUR_C1, clsCounterInfoItem.CounterType.TIME_HOUR_C2 _
 						   , clsCounterInfoItem.CounterType.TIME_MINUTE_C1, clsCounterInfoItem.CounterType.TIME_MINUTE_C2 _
@@ -604,10 +604,10 @@ Partial Public Class frmMonitor
 							If m_objStyleInfo.CounterInfo(intCount).ImageCount = 10 Then
 								m_objCounterValue(intCount).dblMaxValue = 9
 							Else
-								Dim dblDummy As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
+								Dim dblImageCount As Double = m_objStyleInfo.CounterInfo(intCount).ImageCount
 								' 10 - 10/n. With n = 20 the max is 9.5, so each digit spans two
 								' images.
-								m_objCounterValue(intCount).dblMaxValue = 10 - (1 / (dblDummy - (dblDummy / 10 * 9)))
+								m_objCounterValue(intCount).dblMaxValue = 10 - (1 / (dblImageCount - (dblImageCount / 10 * 9)))
 							End If
 						Case clsCounterInfoItem.CounterType.TEXT_FIXED, clsCounterInfoItem.CounterType.TEXT_DATE_YYYY _
 						   , clsCounterInfoItem.CounterType.TEXT_DAE_YY, clsCounterInfoItem.CounterType.TEXT_MONTH _
@@ -728,7 +728,7 @@ Partial Public Class frmMonitor
 			' since its own previous call. So each shared counter is read once per tick, and every
 			' item of that type reuses the result.
 			Dim dblHddInstans As Double = -1
-			Dim dblHddUseRatio As Double = -1
+			Dim dblMemAvailable As Double = -1
 			Dim dblHddWrValue As Double = -1
 			Dim dblHddRdValue As Double = -1
 			Dim dblBatteryInstans As Double = -1
@@ -836,10 +836,10 @@ Partial Public Class frmMonitor
 						   , clsCounterInfoItem.CounterType.MEM_NOW_C1, clsCounterInfoItem.CounterType.MEM_NOW_C2 _
 						   , clsCounterInfoItem.CounterType.MEM_NOW_C3
 							' メモリ(空き容量 MB)
-							If dblHddUseRatio < 0 Then
-								dblHddUseRatio = m_objMemCounter.NextValue
+							If dblMemAvailable < 0 Then
+								dblMemAvailable = m_objMemCounter.NextValue
 							End If
-							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblHddUseRatio
+							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblMemAvailable
 
 							' Free memory as a percentage. For example, 1024 MB available of 4096
 							' MB gives 25 + 0.9 = 25.9.
@@ -889,11 +889,11 @@ Partial Public Class frmMonitor
 							' 端数吸収
 							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblWork + 0.9
 						Case clsCounterInfoItem.CounterType.TEXT_MEM_VALUE
-							If dblHddUseRatio < 0 Then
-								dblHddUseRatio = m_objMemCounter.NextValue
+							If dblMemAvailable < 0 Then
+								dblMemAvailable = m_objMemCounter.NextValue
 							End If
 							' M単位→バイト単位へ
-							dblWork = dblHddUseRatio * (1024 * 1024)
+							dblWork = dblMemAvailable * (1024 * 1024)
 							m_objCounterValue(intCount).dblCounterValue(m_intSecond) = dblWork
 						Case clsCounterInfoItem.CounterType.TEXT_MEM_MAX
 							' メモリ最大値 (M単位→バイト単位へ)
@@ -1074,42 +1074,35 @@ Partial Public Class frmMonitor
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_HOUR12
 							' 時
-							Dim dblDummy As Double = Now.Hour Mod 12
 							' Each minute adds 0.01666, plus one extra step. At minute 59 the
 							' value is hour + 0.9996, so it never reaches the next hour. At minute
 							' 0 it is already 0.01666 above the hour.
-							dblWork = dblDummy + (0.01666 * Now.Minute) + 0.01666
+							dblWork = (Now.Hour Mod 12) + (0.01666 * Now.Minute) + 0.01666
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_HOUR24
 							' 時
-							Dim dblDummy As Double = Now.Hour
-							dblWork = dblDummy + (0.01666 * Now.Minute) + 0.01666
+							dblWork = Now.Hour + (0.01666 * Now.Minute) + 0.01666
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_MINUTE
 							' 分
-							Dim dblDummy As Double = Now.Minute
-							dblWork = dblDummy + (0.01666 * Now.Second) + 0.01666
+							dblWork = Now.Minute + (0.01666 * Now.Second) + 0.01666
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_SECOND
 							' 秒
-							Dim dblDummy As Double = Now.Second
 							' Milliseconds give a smooth sweep, and 59.999 stays below 60.
-							dblWork = dblDummy + (Now.Millisecond / 1000.0#)
+							dblWork = Now.Second + (Now.Millisecond / 1000.0#)
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_HOUR_C1, clsCounterInfoItem.CounterType.TIME_HOUR_C2
 							' 時刻(時)
-							Dim dblDummy As Double = Now.Hour
-							dblWork = dblDummy + (0.01666 * Now.Minute) + 0.01666
+							dblWork = Now.Hour + (0.01666 * Now.Minute) + 0.01666
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_MINUTE_C1, clsCounterInfoItem.CounterType.TIME_MINUTE_C2
 							' 時刻(分)
-							Dim dblDummy As Double = Now.Minute
-							dblWork = dblDummy + (0.01666 * Now.Second) + 0.01666
+							dblWork = Now.Minute + (0.01666 * Now.Second) + 0.01666
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.TIME_SECOND_C1, clsCounterInfoItem.CounterType.TIME_SECOND_C2
 							' 時刻(秒)
-							Dim dblDummy As Double = Now.Second
-							dblWork = dblDummy + (Now.Millisecond / 1000.0#)
+							dblWork = Now.Second + (Now.Millisecond / 1000.0#)
 							blnCalcFlg = True
 						Case clsCounterInfoItem.CounterType.BATTERY_NOW, clsCounterInfoItem.CounterType.TEXT_BATTERY_NOW _
 						   , clsCounterInfoItem.CounterType.BATTERY_NOW_C1, clsCounterInfoItem.CounterType.BATTERY_NOW_C2 _
@@ -1374,11 +1367,11 @@ Partial Public Class frmMonitor
 			tmrDraw.Enabled = False
 
 			Dim objGraph As Graphics = Graphics.FromImage(m_bmpDraw)
-			Dim blnStyle As Boolean
+			Dim blnFullStyle As Boolean
 			If m_objStyleInfo.DrawStyle = clsStyleInfo.DrawStyleType.Full Then
-				blnStyle = True
+				blnFullStyle = True
 			Else
-				blnStyle = False
+				blnFullStyle = False
 			End If
 
 			' すべてのカウンター数分描画オーダー
@@ -1418,7 +1411,7 @@ Partial Public Class frmMonitor
 						' new text goes on.
 						If (m_objStyleInfo.CounterInfo(intCount).Type And clsCounterInfoItem.CounterType.TEXT_MASK) <> 0 Then
 							' 文字表示なら
-							If Not blnStyle Then
+							If Not blnFullStyle Then
 								' スタイル部分描画の場合のみここで描画する
 								If m_objCounterValue(intCount).dblDisplayValue >= 0 Then
 
@@ -1456,7 +1449,7 @@ Partial Public Class frmMonitor
 
 								' Full-style mode only records the frame here. The whole image is
 								' rebuilt after the loop if anything changed.
-								If blnStyle Then
+								If blnFullStyle Then
 									' スタイル全部描画なら後でまとめて描画する
 									m_objCounterValue(intCount).intImgID = intFrameID
 								Else
@@ -1475,7 +1468,7 @@ Partial Public Class frmMonitor
 			Next
 
 			' スタイル全部描画の時は全描画
-			If blnStyle And blnChangeFrame Then
+			If blnFullStyle And blnChangeFrame Then
 
 				' 背景を抜く
 				objGraph.Clear(m_objStyleInfo.TransmitColor)
@@ -1542,7 +1535,6 @@ Partial Public Class frmMonitor
 			MessageBox.Show(clsCommon.GetMessage(modMessage.JSL_E014002) _
 			   , MODULE_NM, MessageBoxButtons.OK, MessageBoxIcon.Hand)
 			tmrDraw.Enabled = False
-		Finally
 		End Try
 	End Sub
 
