@@ -63,9 +63,9 @@ Namespace BriviRen
                 Dim nImageCnt As Integer = objImageList.Count
 
                 ' 画像行数作成
-                Dim nColomCnt As Integer = Fix((nImageCnt + COL_PARTITION_CNT - 1) / COL_PARTITION_CNT)
+                Dim nRowCnt As Integer = Fix((nImageCnt + COL_PARTITION_CNT - 1) / COL_PARTITION_CNT)
                 ' カウンタイメージ生成
-                m_objBmp = New Bitmap(m_szImgSize.Width * COL_PARTITION_CNT, m_szImgSize.Height * nColomCnt)
+                m_objBmp = New Bitmap(m_szImgSize.Width * COL_PARTITION_CNT, m_szImgSize.Height * nRowCnt)
 
                 objGraph = Graphics.FromImage(m_objBmp)
                 objGraph.Clear(colBackColor)

@@ -49,7 +49,7 @@ Partial Class dlgCounter
         Me.lblFontSize = New System.Windows.Forms.Label()
         Me.lblFontName = New System.Windows.Forms.Label()
         Me.lblFont = New System.Windows.Forms.Label()
-        Me.cboFont = New System.Windows.Forms.Button()
+        Me.btnFont = New System.Windows.Forms.Button()
         Me.txtCounterText = New System.Windows.Forms.TextBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
@@ -289,7 +289,7 @@ Partial Class dlgCounter
         Me.grText.Controls.Add(Me.lblFontSize)
         Me.grText.Controls.Add(Me.lblFontName)
         Me.grText.Controls.Add(Me.lblFont)
-        Me.grText.Controls.Add(Me.cboFont)
+        Me.grText.Controls.Add(Me.btnFont)
         Me.grText.Controls.Add(Me.txtCounterText)
         Me.grText.Controls.Add(Me.Label10)
         Me.grText.Location = New System.Drawing.Point(14, 196)
@@ -346,14 +346,14 @@ Partial Class dlgCounter
         Me.lblFont.Text = "Aaあアァ9"
         Me.lblFont.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'cboFont
+        'btnFont
         '
-        Me.cboFont.Location = New System.Drawing.Point(12, 47)
-        Me.cboFont.Name = "cboFont"
-        Me.cboFont.Size = New System.Drawing.Size(71, 23)
-        Me.cboFont.TabIndex = 1
-        Me.cboFont.Text = "フォント"
-        Me.cboFont.UseVisualStyleBackColor = True
+        Me.btnFont.Location = New System.Drawing.Point(12, 47)
+        Me.btnFont.Name = "btnFont"
+        Me.btnFont.Size = New System.Drawing.Size(71, 23)
+        Me.btnFont.TabIndex = 1
+        Me.btnFont.Text = "フォント"
+        Me.btnFont.UseVisualStyleBackColor = True
         '
         'txtCounterText
         '
@@ -444,7 +444,7 @@ Partial Class dlgCounter
     Friend WithEvents cboCounterType As System.Windows.Forms.ComboBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents grText As System.Windows.Forms.GroupBox
-    Friend WithEvents cboFont As System.Windows.Forms.Button
+    Friend WithEvents btnFont As System.Windows.Forms.Button
     Friend WithEvents txtCounterText As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents lblFont As System.Windows.Forms.Label

@@ -314,15 +314,15 @@ Public Class dlgCounter
         Dim objCtrList As List(Of clsCounterInfoItem.CounterType) = clsCommon.GetCategoryList(intCategory)
 
         'カウンタタイプ一覧からリストアイテムの作成
-        For Each strCounterType As clsCounterInfoItem.CounterType In objCtrList
+        For Each intCounterType As clsCounterInfoItem.CounterType In objCtrList
             If m_blnMonitorMode Then
                 ' The filter uses the family of the counter's stored type, not the current combo
                 ' selection. Percent is tested first, so a stored type that also carries a column
                 ' bit is only offered percent types.
                 If (intType And clsCounterInfoItem.CounterType.PERCENT_MASK) <> 0 Then
                     '一列パーセント指定
-                    If (strCounterType And clsCounterInfoItem.CounterType.PERCENT_MASK) <> 0 Then
-                        objLst.Add(New clsCboListItem(strCounterType, clsCommon.CounterTypeToName(strCounterType)))
+                    If (intCounterType And clsCounterInfoItem.CounterType.PERCENT_MASK) <> 0 Then
+                        objLst.Add(New clsCboListItem(intCounterType, clsCommon.CounterTypeToName(intCounterType)))
                     End If
                 ElseIf (intType And clsCounterInfoItem.CounterType.COLUMN1_MASK) <> 0 Or _
                     (intType And clsCounterInfoItem.CounterType.COLUMN2_MASK) <> 0 Or _
@@ -330,23 +330,23 @@ Public Class dlgCounter
                     '一列、二列、三列指定
 
                     'データ
-                    If ((CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN1_MASK) Or _
-                        (CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN2_MASK) Or _
-                        (CInt(strCounterType) And clsCounterInfoItem.CounterType.COLUMN3_MASK)) <> 0 Then
+                    If ((CInt(intCounterType) And clsCounterInfoItem.CounterType.COLUMN1_MASK) Or _
+                        (CInt(intCounterType) And clsCounterInfoItem.CounterType.COLUMN2_MASK) Or _
+                        (CInt(intCounterType) And clsCounterInfoItem.CounterType.COLUMN3_MASK)) <> 0 Then
                         ' A candidate is accepted if it has any of the three column masks set,
                         ' whichever of them the stored type carries.
-                        objLst.Add(New clsCboListItem(strCounterType, clsCommon.CounterTypeToName(strCounterType)))
+                        objLst.Add(New clsCboListItem(intCounterType, clsCommon.CounterTypeToName(intCounterType)))
                     End If
                 ElseIf (intType And clsCounterInfoItem.CounterType.TEXT_MASK) <> 0 Then
                     '文字列指定
 
                     '文字列
-                    If (strCounterType And clsCounterInfoItem.CounterType.TEXT_MASK) <> 0 Then
-                        objLst.Add(New clsCboListItem(strCounterType, clsCommon.CounterTypeToName(strCounterType)))
+                    If (intCounterType And clsCounterInfoItem.CounterType.TEXT_MASK) <> 0 Then
+                        objLst.Add(New clsCboListItem(intCounterType, clsCommon.CounterTypeToName(intCounterType)))
                     End If
                 End If
             Else
-                objLst.Add(New clsCboListItem(strCounterType, clsCommon.CounterTypeToName(strCounterType)))
+                objLst.Add(New clsCboListItem(intCounterType, clsCommon.CounterTypeToName(intCounterType)))
             End If
         Next
 
@@ -493,7 +493,7 @@ Public Class dlgCounter
                 If .UseFlag <> chkUseCounter.Checked Then
                     m_blnChangeFlag = True
                 End If
-                .UseFlag = CType(chkUseCounter.Checked, Boolean)
+                .UseFlag = chkUseCounter.Checked
 
                 'ユーザーカウンタ名称
                 If .UserCounter <> txtUserCounter.Text Then
@@ -680,7 +680,7 @@ Public Class dlgCounter
     ''' <summary>
     ''' フォント選択ボタンクリックイベント
     ''' </summary>
-    Private Sub cboFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFont.Click
+    Private Sub cboFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
         Try
             ' The preview label holds the working font. An item receives it only through SetData
             ' or btnAll_Click.

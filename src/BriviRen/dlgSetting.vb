@@ -5,7 +5,7 @@ Namespace BriviRen
 ''' </summary>
 Public Class dlgSetting
     '定数
-    Private Const MODULE_ID As String = "dlbSetting"          'モジュールＩＤ
+    Private Const MODULE_ID As String = "dlgSetting"          'モジュールＩＤ
     Private Const MODULE_NM As String = "J.S Monitor SC 設定画面"   'モジュール名称
 
     '変数
@@ -445,10 +445,10 @@ Public Class dlgSetting
             m_objStyleInfo.ShowTaskTrayIcon = chkTaskTrayIcon.Checked
 
             '拡大率取得
-            Dim sngtemp As Single = updZoom.Value / 100
+            Dim sngZoom As Single = updZoom.Value / 100
 
             '拡大率変更チェック
-            If m_objStyleInfo.Zoom <> sngtemp Then
+            If m_objStyleInfo.Zoom <> sngZoom Then
 
                 '変更フラグON
                 m_blnChangeFlag = True
@@ -456,7 +456,7 @@ Public Class dlgSetting
             End If
 
             '拡大率保存
-            m_objStyleInfo.Zoom = sngtemp
+            m_objStyleInfo.Zoom = sngZoom
 
             '再描画時クリア保存
             m_blnDrawBeforeFlag = chkDrawClear.Checked
