@@ -107,7 +107,7 @@ Public Class DialogTests
                                               Counter("CPU", clsCounterInfoItem.CounterCategoryType.CPU_TYPE, clsCounterInfoItem.CounterType.CPU_NOW))
         Dim objColor As GarvoZo.ColorSelect = DirectCast(Member(dlg, "clrFontColor"), GarvoZo.ColorSelect)
         WhenShown(Of GarvoZo.frmColorSelect)(Sub(frmPick) Click(frmPick, "btnColor11"))
-        DirectCast(Member(objColor, "brnSelect"), Button).PerformClick()
+        DirectCast(Member(objColor, "btnSelect"), Button).PerformClick()
         DirectCast(Member(dlg, "lblFont"), Label).Font = New Font("DejaVu Sans", 12)
 
         AnswerMessageBox(New List(Of String), DialogResult.Yes)

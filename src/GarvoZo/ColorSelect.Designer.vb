@@ -21,7 +21,7 @@ Partial Class ColorSelect
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lblColor = New System.Windows.Forms.Label
-        Me.brnSelect = New System.Windows.Forms.Button
+        Me.btnSelect = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lblColor
@@ -36,20 +36,20 @@ Partial Class ColorSelect
         Me.lblColor.Text = "R:999 G:999 B:999"
         Me.lblColor.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'brnSelect
+        'btnSelect
         '
-        Me.brnSelect.Location = New System.Drawing.Point(117, -1)
-        Me.brnSelect.Name = "brnSelect"
-        Me.brnSelect.Size = New System.Drawing.Size(38, 21)
-        Me.brnSelect.TabIndex = 1
-        Me.brnSelect.Text = "選択"
-        Me.brnSelect.UseVisualStyleBackColor = True
+        Me.btnSelect.Location = New System.Drawing.Point(117, -1)
+        Me.btnSelect.Name = "btnSelect"
+        Me.btnSelect.Size = New System.Drawing.Size(38, 21)
+        Me.btnSelect.TabIndex = 1
+        Me.btnSelect.Text = "選択"
+        Me.btnSelect.UseVisualStyleBackColor = True
         '
         'ColorSelect
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Controls.Add(Me.brnSelect)
+        Me.Controls.Add(Me.btnSelect)
         Me.Controls.Add(Me.lblColor)
         Me.Name = "ColorSelect"
         Me.Size = New System.Drawing.Size(154, 19)
@@ -57,7 +57,7 @@ Partial Class ColorSelect
 
     End Sub
     Friend WithEvents lblColor As System.Windows.Forms.Label
-    Friend WithEvents brnSelect As System.Windows.Forms.Button
+    Friend WithEvents btnSelect As System.Windows.Forms.Button
 
 End Class
 End Namespace

@@ -166,13 +166,13 @@ Public Class ctlColor
     Private Sub btnElse_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btnElse.Click
 
-        Using cdlgFont As New ColorDialog
-            cdlgFont.Color = m_clrColor
-            cdlgFont.FullOpen = True    'カスタムカラーを表示する
+        Using cdlgColor As New ColorDialog
+            cdlgColor.Color = m_clrColor
+            cdlgColor.FullOpen = True    'カスタムカラーを表示する
             ' Cancel leaves the colour unchanged and raises no event.
-            If cdlgFont.ShowDialog(Me) = DialogResult.OK Then
-                m_clrColor = cdlgFont.Color
-                lblElse.BackColor = cdlgFont.Color
+            If cdlgColor.ShowDialog(Me) = DialogResult.OK Then
+                m_clrColor = cdlgColor.Color
+                lblElse.BackColor = cdlgColor.Color
                 lblColor.BackColor = m_clrColor
                 lblRGB.Text = String.Format("R:{0:000} G:{1:000} B:{2:000}", m_clrColor.R, m_clrColor.G, m_clrColor.B)
                 RaiseEvent SelectColor(Me, New SelectColor_Args(m_clrColor))

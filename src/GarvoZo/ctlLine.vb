@@ -22,7 +22,7 @@ Public Class ctlLine
         End Sub
     End Class
 
-    Private m_btnColor(5) As Button
+    Private m_btnLine(5) As Button
 
 
     Private m_intLineWidth As Integer = 1
@@ -34,14 +34,14 @@ Public Class ctlLine
 
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
         ' コントロールへのイベント割り当て
-        m_btnColor(0) = btnNone
-        m_btnColor(1) = btnLine1
-        m_btnColor(2) = btnLine2
-        m_btnColor(3) = btnLine3
-        m_btnColor(4) = btnLine4
-        m_btnColor(5) = btnLine5
-        For Each Button As Button In m_btnColor
-            With Button
+        m_btnLine(0) = btnNone
+        m_btnLine(1) = btnLine1
+        m_btnLine(2) = btnLine2
+        m_btnLine(3) = btnLine3
+        m_btnLine(4) = btnLine4
+        m_btnLine(5) = btnLine5
+        For Each btn As Button In m_btnLine
+            With btn
                 AddHandler .Click, AddressOf Button_Click
                 AddHandler .KeyDown, AddressOf Button_KeyDown
             End With
@@ -111,7 +111,7 @@ Public Class ctlLine
 
         picWidth.Refresh()
 
-        RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, CType(m_intDashStyle, Integer)))
+        RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, m_intDashStyle))
     End Sub
 
     Private Sub Button_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
@@ -143,7 +143,7 @@ Public Class ctlLine
 
             picWidth.Refresh()
 
-            RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, CType(m_intDashStyle, Integer)))
+            RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, m_intDashStyle))
         End If
     End Sub
 
@@ -151,7 +151,7 @@ Public Class ctlLine
 
 #Region "Load"
 
-    Private Sub ctlColor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctlLine_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tmrStart.Interval = 200
         tmrStart.Enabled = True
     End Sub
@@ -190,7 +190,7 @@ Public Class ctlLine
 
     Private Sub picWidth_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picWidth.Paint
         If m_intLineWidth > 0 Then
-            Using pen As New Pen(Color.Black, CType(m_intLineWidth, Single))
+            Using pen As New Pen(Color.Black, m_intLineWidth)
                 pen.DashStyle = m_intDashStyle
                 ' The line runs from x 50 to 120, clear of the label (x 3 to 45) and the spin box
                 ' (from x 128). At y 11 it sits in the middle of the 25-pixel box.
@@ -210,7 +210,7 @@ Public Class ctlLine
         If m_intLineWidth > 0 Then
             m_intLineWidth = Convert.ToInt32(updWidth.Value)
             picWidth.Refresh()
-            RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, CType(m_intDashStyle, Integer)))
+            RaiseEvent SelectLine(Me, New SelectLine_Args(m_intLineWidth, m_intDashStyle))
         End If
     End Sub
 End Class

@@ -39,9 +39,9 @@ Public Class frmPdhCounter
         Get
             '\Processor(*)\%Processor Time
             ' \\MyComputer\Processor(0)\% Processor Time
-            Dim strCategory As Object = String.Empty
-            Dim strCounter As Object = String.Empty
-            Dim strInstanceNm As Object = String.Empty
+            Dim strCategory As String = String.Empty
+            Dim strCounter As String = String.Empty
+            Dim strInstanceNm As String = String.Empty
 
             If Me.cboPfObject.Items.Count > 0 Then
                 strCategory = DirectCast(Me.cboPfObject.SelectedItem, PerformanceCounterCategory).CategoryName
@@ -66,8 +66,8 @@ Public Class frmPdhCounter
             '\Processor(*)\%Processor Time
             ' \\MyComputer\Processor(0)\% Processor Time
             Const V_STR_PARENTHESIS As String = "("
-            Dim TmpArray() As String
-            Dim TmpNoneCmp As Object
+            Dim strPathParts() As String
+            Dim intParenthesis As Integer
             m_strCategoryNm = String.Empty
             m_strCounterNm = String.Empty
             m_strInstanceNm = String.Empty
@@ -77,22 +77,22 @@ Public Class frmPdhCounter
                 ' Processor Time".
                 If Value.Substring(0, 2) = "\\" Then
                     '\\MyComputer\Processor(0)\% Processor Time
-                    TmpArray = Value.Split(New Char() {"\"c})
-                    m_strCategoryNm = TmpArray(3)
-                    m_strInstanceNm = TmpArray(3)
-                    m_strCounterNm = TmpArray(4)
+                    strPathParts = Value.Split(New Char() {"\"c})
+                    m_strCategoryNm = strPathParts(3)
+                    m_strInstanceNm = strPathParts(3)
+                    m_strCounterNm = strPathParts(4)
                 Else
                     '\Processor(*)\%Processor Time
-                    TmpArray = Value.Split(New Char() {"\"c})
-                    m_strCategoryNm = TmpArray(1)
-                    m_strInstanceNm = TmpArray(1)
-                    m_strCounterNm = TmpArray(2)
+                    strPathParts = Value.Split(New Char() {"\"c})
+                    m_strCategoryNm = strPathParts(1)
+                    m_strInstanceNm = strPathParts(1)
+                    m_strCounterNm = strPathParts(2)
                 End If
                 '\Processor(*)      => カテゴリ + インスタンス
-                TmpNoneCmp = m_strCategoryNm.IndexOf(V_STR_PARENTHESIS)
-                If TmpNoneCmp > 0 Then
-                    m_strCategoryNm = m_strCategoryNm.Substring(0, TmpNoneCmp)
-                    m_strInstanceNm = m_strInstanceNm.Substring(TmpNoneCmp + 1, m_strInstanceNm.Length - (TmpNoneCmp + 2))
+                intParenthesis = m_strCategoryNm.IndexOf(V_STR_PARENTHESIS)
+                If intParenthesis > 0 Then
+                    m_strCategoryNm = m_strCategoryNm.Substring(0, intParenthesis)
+                    m_strInstanceNm = m_strInstanceNm.Substring(intParenthesis + 1, m_strInstanceNm.Length - (intParenthesis + 2))
                 Else
                     ' A category without an instance, e.g. "\Memory\Available MBytes".
                     m_strInstanceNm = "" 'インスタンスのない場合を考慮
