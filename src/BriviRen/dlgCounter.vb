@@ -680,7 +680,7 @@ Public Class dlgCounter
     ''' <summary>
     ''' フォント選択ボタンクリックイベント
     ''' </summary>
-    Private Sub cboFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
+    Private Sub btnFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFont.Click
         Try
             ' The preview label holds the working font. An item receives it only through SetData
             ' or btnAll_Click.

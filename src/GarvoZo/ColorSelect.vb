@@ -26,7 +26,7 @@ Public Class ColorSelect
     End Sub
 
     '選択ボタンを押した時
-    Private Sub brnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
+    Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         Using winColorSelect As New frmColorSelect
 
             ' In control coordinates, y=21 is just below the 19-pixel label and the button's bottom
